@@ -1,0 +1,509 @@
+Imports System.Web.Services
+Imports System.Math
+Imports System.Web.UI
+Imports System.Web.UI.WebControls
+Imports System.Web
+Imports CAS.Common.BLL.StoreCommon
+Namespace ASP
+Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
+    Inherits Store_MultipleItemStockAdjustment
+
+    Private Shared __stringResource As Object
+    Private Shared __fileDependencies As Object
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control264(ByVal __ctrl As System.Web.UI.Control)
+        ' Builds one history row. The order of the AddParsedSubObject calls is the order of the
+        ' row's HTML. The data-bound literals get their text when the row is data bound.
+        Dim openingLiteral As System.Web.UI.DataBoundLiteralControl = __BuildControl__control265()
+        Dim hiddenField1, hiddenField2, hiddenField3 As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim middleLiteral As System.Web.UI.DataBoundLiteralControl
+        Dim firstLabel, secondLabel As System.Web.UI.WebControls.Label
+        Dim closingLiteral As System.Web.UI.DataBoundLiteralControl
+        Dim rowImageButton As System.Web.UI.WebControls.ImageButton
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
+        parser.AddParsedSubObject(openingLiteral)
+        ' The three hidden fields sit inside the repeater item, so their client IDs are made
+        ' unique for each row.
+        hiddenField1 = __BuildControl__control266()
+        parser.AddParsedSubObject(hiddenField1)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
+        hiddenField2 = __BuildControl__control267()
+        parser.AddParsedSubObject(hiddenField2)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
+        hiddenField3 = __BuildControl__control268()
+        parser.AddParsedSubObject(hiddenField3)
+        middleLiteral = __BuildControl__control269()
+        parser.AddParsedSubObject(middleLiteral)
+        firstLabel = __BuildControl__control270()
+        parser.AddParsedSubObject(firstLabel)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""text-align: right;"">" & vbCrLf & "                                                    "))
+        secondLabel = __BuildControl__control271()
+        parser.AddParsedSubObject(secondLabel)
+        closingLiteral = __BuildControl__control272()
+        parser.AddParsedSubObject(closingLiteral)
+        ' The per-row image button is added last, just before the closing div, td and tr of the
+        ' row.
+        rowImageButton = __BuildControl__control273()
+        parser.AddParsedSubObject(rowImageButton)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </div>" & vbCrLf & vbCrLf & "                                                </td>" & vbCrLf & "                                            </tr>" & vbCrLf & vbCrLf & "                                        "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control274(ByVal __ctrl As System.Web.UI.Control)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
+        ' Only closes the table. This template adds no server controls.
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            </tbody>" & vbCrLf & "                        </table>" & vbCrLf & "                                             " & vbCrLf & vbCrLf & "                            " & vbCrLf & "                                        "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlrptStockAdjustmentHistory() As System.Web.UI.WebControls.Repeater
+        Dim result As System.Web.UI.WebControls.Repeater
+        Dim newControl As System.Web.UI.WebControls.Repeater = New System.Web.UI.WebControls.Repeater()
+        ' The field is assigned before the templates, so page code can refer to
+        ' rptStockAdjustmentHistory as soon as this builder has run.
+        rptStockAdjustmentHistory = newControl
+        ' Each template builder runs when the repeater creates that part. The item template runs
+        ' once for each bound row.
+        newControl.HeaderTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control263))
+        newControl.ItemTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control264))
+        ' The footer closes the tbody and table that the rows are written into. The item template
+        ' writes only the row content and its closing tr.
+        newControl.FooterTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control274))
+        newControl.ID = "rptStockAdjustmentHistory"
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControldivcontent() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        divcontent = newControl
+        newControl.ID = "divcontent"
+        Dim historyRepeater As System.Web.UI.WebControls.Repeater
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        ' The history area has a fixed height with overflow hidden. Rows beyond 389px are cut off
+        ' rather than scrolled.
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                <div style=""height: 389px; overflow:hidden; width: 100%; margin-top: 20px;"">" & vbCrLf & "                                    "))
+        historyRepeater = __BuildControlrptStockAdjustmentHistory()
+        parser.AddParsedSubObject(historyRepeater)
+        ' The markup after the repeater comes from the page resource at this offset and length,
+        ' and closes what the literal above opens.
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12996, 1441, True))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControldivNoContent() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        divNoContent = newControl
+        newControl.ID = "divNoContent"
+        ' Visible = False on the server means the div is not sent to the browser at all. Client
+        ' script cannot show it; the server has to turn it on during a postback.
+        newControl.Visible = False
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 54%; height: 32px; margin-top: 11%; text-align: center; font-size: 1.5em; text-transform: uppercase; border: 2px solid rgb(250, 250, 250); padding: 10px; background-color: rgb(105, 101, 101); color: rgb(246, 247, 240); margin-left: 20%; border-radius: 32px;")
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    No data found" & vbCrLf & "                "))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControltrRepeater() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        trRepeater = newControl
+        newControl.ID = "trRepeater"
+        Dim fromSpan As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim fromDateText As System.Web.UI.HtmlControls.HtmlInputText
+        Dim toSpan As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim toDateText As System.Web.UI.HtmlControls.HtmlInputText
+        Dim searchButton As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim contentDiv, noContentDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        ' DivSerach is plain markup, not a server control, so server code cannot reach it. The
+        ' spelling of the id stays as written.
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            <div id=""DivSerach"" style=""margin-left: 23%;"">" & vbCrLf & "                                "))
+        fromSpan = __BuildControlSpan1()
+        parser.AddParsedSubObject(fromSpan)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                "))
+        fromDateText = __BuildControltxtFrmDate()
+        parser.AddParsedSubObject(fromDateText)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                "))
+        toSpan = __BuildControlSpan2()
+        parser.AddParsedSubObject(toSpan)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                "))
+        toDateText = __BuildControltxtToDate()
+        parser.AddParsedSubObject(toDateText)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                "))
+        searchButton = __BuildControlbtnSearchHistory()
+        parser.AddParsedSubObject(searchButton)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            </div>" & vbCrLf & "                            "))
+        contentDiv = __BuildControldivcontent()
+        parser.AddParsedSubObject(contentDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & vbCrLf & "                "))
+        noContentDiv = __BuildControldivNoContent()
+        parser.AddParsedSubObject(noContentDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "            "))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControldivDisplayUnitEntry() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        divDisplayUnitEntry = newControl
+        ' TemplateControl is set so that anything inside this div that resolves paths or resources
+        ' does so against this page.
+        newControl.TemplateControl = Me
+        newControl.ID = "divDisplayUnitEntry"
+        ' Hidden the same way, which leaves out the whole history section with it: the search box,
+        ' date fields, the repeater and the no-data message. The dialog can only appear after a
+        ' postback that makes it visible.
+        newControl.Visible = False
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "LGBorder EntryDiv")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "color: black; width: 93%; height: 80%; min-height: 107px;top:9%;margin-top:0px !important;margin-left:3.3% !important")
+        Dim closeRemarksButton As System.Web.UI.WebControls.ImageButton
+        Dim repeaterDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        <div id=""divCloseRemarks"" class=""divCloseRemarksDisp"">" & vbCrLf & "                            "))
+        closeRemarksButton = __BuildControlbtnCloseRemarks()
+        parser.AddParsedSubObject(closeRemarksButton)
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(14437, 307, True))
+        repeaterDiv = __BuildControltrRepeater()
+        parser.AddParsedSubObject(repeaterDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & " "))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control13(ByVal __ctrl As System.Web.UI.Control)
+        ' Builds the content of UpdatePanel1. Every hidden field here is inside the panel, so each
+        ' async postback re-renders it with the server's current value. The hidden fields built in
+        ' form1 (outlet code, action state, item listing) are outside the panel and are not
+        ' refreshed by those postbacks.
+        Dim tempItemCode, txSaleTaxPer As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim refreshButton As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim adjustItemRepeater As System.Web.UI.WebControls.Repeater
+        Dim batchDetailsDiv, nilStockBatchesDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim drawTableButton As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim nilStockDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim reopenAdjDialog As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim backgroundDiv, displayUnitEntryDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim tempBreakableQty, tempBreakable, tempMRP, tempPRate, txCode, newTaxCode, taxDesc, modeField As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        tempItemCode = __BuildControlhdnTempItemCode()
+        parser.AddParsedSubObject(tempItemCode)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        tempBreakableQty = __BuildControlhdnTempBreakableQty()
+        parser.AddParsedSubObject(tempBreakableQty)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        tempBreakable = __BuildControlhdnTempBreakable()
+        parser.AddParsedSubObject(tempBreakable)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        tempMRP = __BuildControlhdnTempMRP()
+        parser.AddParsedSubObject(tempMRP)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        tempPRate = __BuildControlhdnTempPRate()
+        parser.AddParsedSubObject(tempPRate)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                         "))
+        txCode = __BuildControlhdntxcode()
+        parser.AddParsedSubObject(txCode)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        newTaxCode = __BuildControlhidnewtaxcode()
+        parser.AddParsedSubObject(newTaxCode)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        taxDesc = __BuildControlhdntaxdesc()
+        parser.AddParsedSubObject(taxDesc)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        modeField = __BuildControlhdnmode()
+        parser.AddParsedSubObject(modeField)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        txSaleTaxPer = __BuildControlhdnTxSaleTaxPer()
+        parser.AddParsedSubObject(txSaleTaxPer)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                         "))
+        refreshButton = __BuildControlbtnrefresh()
+        parser.AddParsedSubObject(refreshButton)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        adjustItemRepeater = __BuildControlRptrAdjustItem()
+        parser.AddParsedSubObject(adjustItemRepeater)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                        "))
+        batchDetailsDiv = __BuildControldivBatchDetails()
+        parser.AddParsedSubObject(batchDetailsDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                        "))
+        nilStockBatchesDiv = __BuildControldivNilStockBatches()
+        parser.AddParsedSubObject(nilStockBatchesDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                        "))
+        drawTableButton = __BuildControlbtnDrawTable()
+        parser.AddParsedSubObject(drawTableButton)
+        ' divErrorMessage is plain markup inside the panel, so whatever script puts into it is
+        ' replaced each time the panel updates.
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        <div id=""divErrorMessage"" style="""">" & vbCrLf & "                        </div>" & vbCrLf & vbCrLf & "                        "))
+        nilStockDiv = __BuildControldivNilStock()
+        parser.AddParsedSubObject(nilStockDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                           "))
+        reopenAdjDialog = __BuildControlhdnReopenAdjDialog()
+        parser.AddParsedSubObject(reopenAdjDialog)
+        ' The reopen flag is inside the panel as well, so its value comes back from the server
+        ' with every partial update.
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                   " & vbCrLf & "   " & vbCrLf & "                        " & vbCrLf & "                           "))
+        backgroundDiv = __BuildControldivBackground()
+        parser.AddParsedSubObject(backgroundDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                    "))
+        displayUnitEntryDiv = __BuildControldivDisplayUnitEntry()
+        parser.AddParsedSubObject(displayUnitEntryDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "          " & vbCrLf & "                    "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control276() As System.Web.UI.AsyncPostBackTrigger
+        Dim result As System.Web.UI.AsyncPostBackTrigger
+        Dim trigger As System.Web.UI.AsyncPostBackTrigger = New System.Web.UI.AsyncPostBackTrigger()
+        ' Must equal the ID set on the View button. Without this trigger, its ServerClick would
+        ' cause a full postback instead of refreshing only UpdatePanel1.
+        trigger.ControlID = "btnViewHistory"
+        trigger.EventName = "ServerClick"
+        result = trigger
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control277() As System.Web.UI.AsyncPostBackTrigger
+        Dim result As System.Web.UI.AsyncPostBackTrigger
+        Dim trigger As System.Web.UI.AsyncPostBackTrigger = New System.Web.UI.AsyncPostBackTrigger()
+        ' Must equal the ID set on the Save button. Renaming either one breaks the partial update.
+        ' The Close button has no trigger, so any postback from it is a full one.
+        trigger.ControlID = "btSave"
+        trigger.EventName = "ServerClick"
+        result = trigger
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control275(ByVal __ctrl As System.Web.UI.UpdatePanelTriggerCollection)
+        Dim viewHistoryTrigger As System.Web.UI.AsyncPostBackTrigger = __BuildControl__control276()
+        __ctrl.Add(viewHistoryTrigger)
+        Dim saveTrigger As System.Web.UI.AsyncPostBackTrigger = __BuildControl__control277()
+        __ctrl.Add(saveTrigger)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlUpdatePanel1() As System.Web.UI.UpdatePanel
+        Dim result As System.Web.UI.UpdatePanel
+        Dim newPanel As System.Web.UI.UpdatePanel = New System.Web.UI.UpdatePanel()
+        UpdatePanel1 = newPanel
+        ' The content template is instantiated when the panel builds its children, not here. Until
+        ' then, the controls from __BuildControl__control13 do not exist.
+        newPanel.ContentTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control13))
+        newPanel.ID = "UpdatePanel1"
+        ' Triggers are attached while the panel is being built, before the page is processed. Both
+        ' buttons are created later in form1, outside the panel, so the triggers find them only by
+        ' ID at run time.
+        __BuildControl__control275(newPanel.Triggers)
+        result = newPanel
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnViewHistory() As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
+        btnViewHistory = newButton
+        ' type="button" stops the browser from submitting the form on click. A postback happens
+        ' only through script rendered for the click.
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("class", "NewButton")
+        newButton.ID = "btnViewHistory"
+        newButton.Value = " View [Alt+V] "
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 5px; height: 30px; width: 100px;")
+        ' Only the View button gets an accesskey here. The Alt hints in the Save and Close labels
+        ' are label text; this builder sets no accesskey for them.
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("accesskey", "V")
+        result = newButton
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtSave() As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
+        btSave = newButton
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("class", "NewButton")
+        newButton.ID = "btSave"
+        newButton.Value = " Save[Alt+S]"
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 5px; height: 30px; width: 100px;")
+        result = newButton
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlCloseButton() As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
+        CloseButton = newButton
+        ' Close is the only one of the three buttons whose Name is set explicitly.
+        newButton.Name = "CloseButton"
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("class", "NewButton")
+        newButton.ID = "CloseButton"
+        newButton.Value = "Close[Alt+O]"
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 5px; height: 30px; width: 100px;")
+        result = newButton
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlform1() As System.Web.UI.HtmlControls.HtmlForm
+        Dim result As System.Web.UI.HtmlControls.HtmlForm
+        Dim newForm As System.Web.UI.HtmlControls.HtmlForm = New System.Web.UI.HtmlControls.HtmlForm()
+        form1 = newForm
+        newForm.ID = "form1"
+        Dim scriptManager As System.Web.UI.ScriptManager
+        Dim updatePanel As System.Web.UI.UpdatePanel
+        Dim viewHistoryButton, saveButton, closeButtonControl As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim rightCloseButtonDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim loadMessage As System.Web.UI.UpdateProgress
+        Dim outletCode, actionState, itemListing As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim itemDateDiv, hospDiv, userDiv As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim parser As System.Web.UI.IParserAccessor = newForm
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "        "))
+        ' The ScriptManager is added first in the form. The UpdatePanel and UpdateProgress added
+        ' after it depend on it.
+        scriptManager = __BuildControlScriptManager1()
+        parser.AddParsedSubObject(scriptManager)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "        <div id=""divLoadStatus"" class=""divLoadStatus"" style=""display: none"">" & vbCrLf & "        </div>" & vbCrLf & "        "))
+        rightCloseButtonDiv = __BuildControlDivRightCloseButton()
+        parser.AddParsedSubObject(rightCloseButtonDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "            "))
+        loadMessage = __BuildControldivLoadMessage()
+        parser.AddParsedSubObject(loadMessage)
+        ' The static markup between the load message and the hidden fields comes from the page
+        ' resource. The same applies to the other resource-based literals in this form.
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(14744, 506, True))
+        outletCode = __BuildControlhdnOutletCode()
+        parser.AddParsedSubObject(outletCode)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    "))
+        actionState = __BuildControlhdnActionState()
+        parser.AddParsedSubObject(actionState)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                   "))
+        itemListing = __BuildControlhdnItemListing()
+        parser.AddParsedSubObject(itemListing)
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15250, 451, True))
+        itemDateDiv = __BuildControldtxt_ItemivDate()
+        parser.AddParsedSubObject(itemDateDiv)
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15701, 278, True))
+        hospDiv = __BuildControldivHosp()
+        parser.AddParsedSubObject(hospDiv)
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15979, 293, True))
+        userDiv = __BuildControldivUser()
+        parser.AddParsedSubObject(userDiv)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                      </td>" & vbCrLf & "                   </tr>" & vbCrLf & "                    </table>" & vbCrLf & "                </div>" & vbCrLf & vbCrLf & "            <div id=""divDetl"" style=""width:100%;box-sizing:border-box"" class=""LGBorder LGShadow"">" & vbCrLf & "                "))
+        ' The panel is added between the header table and the button row. The buttons that follow
+        ' are outside it and reach it only through the triggers.
+        updatePanel = __BuildControlUpdatePanel1()
+        parser.AddParsedSubObject(updatePanel)
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(16272, 346, True))
+        viewHistoryButton = __BuildControlbtnViewHistory()
+        parser.AddParsedSubObject(viewHistoryButton)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                "))
+        saveButton = __BuildControlbtSave()
+        parser.AddParsedSubObject(saveButton)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                "))
+        closeButtonControl = __BuildControlCloseButton()
+        parser.AddParsedSubObject(closeButtonControl)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                    </table>" & vbCrLf & "            </div>" & vbCrLf & "         " & vbCrLf & "    "))
+        result = newForm
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControlTree(ByVal __ctrl As pharmacystore_multipleitemstockadjustment_aspx)
+        ' Event validation is switched off before any control exists, so it covers every postback
+        ' to this page, including the async ones from UpdatePanel1.
+        __ctrl.EnableEventValidation = False
+        ' Culture is set before the tree is built, so any culture-sensitive formatting done while
+        ' the controls are created uses the request's culture.
+        InitializeCulture()
+        Dim pageHead As System.Web.UI.HtmlControls.HtmlHead = __BuildControlHead1()
+        Dim pageForm As System.Web.UI.HtmlControls.HtmlForm
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
+        parser.AddParsedSubObject(pageHead)
+        pageForm = __BuildControlform1()
+        parser.AddParsedSubObject(pageForm)
+        __ctrl.SetRenderMethodDelegate(New System.Web.UI.RenderMethod(AddressOf __Render__control1))
+    End Sub
+
+    ''' <summary>
+    ''' Renders the page around its two top-level children. Controls(0) is the head and Controls(1)
+    ''' is the form, in the order __BuildControlTree adds them. Adding another top-level control
+    ''' before the form would shift these indexes.
+    ''' </summary>
+    Private Sub __Render__control1(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
+        __w.Write(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf)
+        parameterContainer.Controls(0).RenderControl(__w)
+        Me.WriteUTF8ResourceString(__w, 16618, 14169, True)
+        ' The session value is written straight into the markup between the head and the form. If
+        ' the key is missing, Write receives Nothing and writes no text.
+        __w.Write(Session("StoreCounter"))
+        Me.WriteUTF8ResourceString(__w, 30787, 16091, True)
+        parameterContainer.Controls(1).RenderControl(__w)
+        ' These closing tags pair with markup written earlier in this method, so the head and form
+        ' must stay between them.
+        __w.Write(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub FrameworkInitialize()
+        MyBase.FrameworkInitialize()
+        ' This must run before the tree is built. Every CreateResourceBasedLiteralControl call
+        ' reads its markup from this resource by offset and length, and would have nothing to read
+        ' if the order were swapped.
+        Me.SetStringResourcePointer(__stringResource, 0)
+        __BuildControlTree(Me)
+        AddWrappedFileDependencies(__fileDependencies)
+        ' Runs last, after the tree is built. Form, query string and cookie values are checked
+        ' when they are first read after this call, not before.
+        Request.ValidateInput()
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Public Overrides Function GetTypeHashCode() As Integer
+        ' A fixed value for this page type. View state produced under a different type hash is not
+        ' accepted for this page.
+        Return 1369611112
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Public Overrides Sub ProcessRequest(ByVal context As System.Web.HttpContext)
+        ' Only forwards the request to the base page handler.
+        MyBase.ProcessRequest(context)
+    End Sub
+
+End Class
+End Namespace
+
+Namespace __ASP
+''' <summary>
+''' Creates the page directly through a shared method, without reflection.
+''' </summary>
+Friend Class FastObjectFactory_app_web_multipleitemstockadjustment_aspx_90240c59
+
+    ''' <summary>
+    ''' Private, so no instance of this factory is ever created; only the shared method is used.
+    ''' </summary>
+    Private Sub New()
+    End Sub
+
+    Public Shared Function Create_ASP_pharmacystore_multipleitemstockadjustment_aspx() As Object
+        Return New Global.ASP.pharmacystore_multipleitemstockadjustment_aspx()
+    End Function
+
+End Class
+End Namespace
