@@ -64,8 +64,8 @@ Partial Class Store_MultipleItemStockAdjustment
         ' The store parameter table is kept in ViewState so it stays available on postbacks.
         ViewState("params") = dtStr
         If dtStr.Rows.Count > 0 Then
-            If Not (IsDBNull(dtStr(0)("PSN_GRNQTYDECIMAL"))) Then
-                hidQtyRound.Value = dtStr(0)("PSN_GRNQTYDECIMAL")
+            If Not (IsDBNull(dtStr.Rows(0)("PSN_GRNQTYDECIMAL"))) Then
+                hidQtyRound.Value = dtStr.Rows(0)("PSN_GRNQTYDECIMAL")
             Else
                 hidQtyRound.Value = 2
             End If

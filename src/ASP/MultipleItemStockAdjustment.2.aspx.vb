@@ -12,6 +12,357 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     Private Shared __fileDependencies As Object
 
     <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control263(ByVal __ctrl As System.Web.UI.Control)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
+        ' Opens the history table, its heading row and the tbody that the rows go into.
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(10289, 2707, True))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control265() As System.Web.UI.DataBoundLiteralControl
+        Dim result As System.Web.UI.DataBoundLiteralControl
+        Dim newControl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(2, 1)
+        newControl.TemplateControl = Me
+        newControl.SetStaticString(0, vbCrLf & vbCrLf & "                                            <tr>" & vbCrLf & "                                                <td style=""text-align: left; width: 1%;"">" & vbCrLf & "                                                    ")
+        newControl.SetStaticString(1, vbCrLf & "                                                    ")
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBind__control265
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBind__control265(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.SetDataBoundString(0, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control266() As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        newControl.TemplateControl = Me
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        newControl.ID = "hdnItemCode"
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control266
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBinding__control266(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.HtmlControls.HtmlInputHidden = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.Value = System.Convert.ToString(Container.DataItem("IT_CODE"), System.Globalization.CultureInfo.CurrentCulture)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control267() As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        newControl.TemplateControl = Me
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        newControl.ID = "hdnItemDocNo"
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control267
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBinding__control267(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.HtmlControls.HtmlInputHidden = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.Value = System.Convert.ToString(Container.DataItem("ITC_DOCNO"), System.Globalization.CultureInfo.CurrentCulture)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control268() As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        newControl.TemplateControl = Me
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        newControl.ID = "hdnItemDocType"
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control268
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBinding__control268(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.HtmlControls.HtmlInputHidden = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.Value = System.Convert.ToString(Container.DataItem("ITC_DOCTYPE"), System.Globalization.CultureInfo.CurrentCulture)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control269() As System.Web.UI.DataBoundLiteralControl
+        Dim result As System.Web.UI.DataBoundLiteralControl
+        Dim newControl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(6, 5)
+        newControl.TemplateControl = Me
+        newControl.SetStaticString(0, vbCrLf & "                                                    " & vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 7%;"">" & vbCrLf & "                                                    ")
+        newControl.SetStaticString(1, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td title=""")
+        newControl.SetStaticString(2, " "">" & vbCrLf & "                                                    <span class=""spnPatientName"">")
+        newControl.SetStaticString(3, " </span>" & vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 5%;"">" & vbCrLf & "                                                    ")
+        newControl.SetStaticString(4, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    ")
+        newControl.SetStaticString(5, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""text-align: right;"">" & vbCrLf & "                                                    ")
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBind__control269
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBind__control269(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.SetDataBoundString(0, System.Convert.ToString(CDate(Container.DataItem("STD_DATE").ToString).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, System.Convert.ToString(Container.DataItem("ITC_DESC").ToString.Trim(), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, System.Convert.ToString(Container.DataItem("ITC_DESC").ToString.Trim(), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(3, System.Convert.ToString(If(Container.DataItem("MCC_BATCHRQD") = "Y", Container.DataItem("ITC_BATCHNO"), " "), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(4, System.Convert.ToString(If(Container.DataItem("ITC_TYPE") = "E", "Excess", "Short"), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control270() As System.Web.UI.WebControls.Label
+        Dim result As System.Web.UI.WebControls.Label
+        Dim newControl As System.Web.UI.WebControls.Label = New System.Web.UI.WebControls.Label()
+        newControl.TemplateControl = Me
+        newControl.ApplyStyleSheetSkin(Me)
+        newControl.ID = "lblQty"
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control270
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBinding__control270(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.WebControls.Label = CType(sender, System.Web.UI.WebControls.Label)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.Text = System.Convert.ToString(If(IsDBNull(Container.DataItem("ITN_QTY")), 0, FormatNumber(CDbl(Container.DataItem("ITN_QTY")), CInt(hidQtyRound.Value.Trim()), TriState.UseDefault, TriState.UseDefault, TriState.False)), System.Globalization.CultureInfo.CurrentCulture)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control271() As System.Web.UI.WebControls.Label
+        Dim result As System.Web.UI.WebControls.Label
+        Dim newControl As System.Web.UI.WebControls.Label = New System.Web.UI.WebControls.Label()
+        newControl.TemplateControl = Me
+        newControl.ApplyStyleSheetSkin(Me)
+        newControl.ID = "lblPRate"
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control271
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBinding__control271(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.WebControls.Label = CType(sender, System.Web.UI.WebControls.Label)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.Text = System.Convert.ToString(If(IsDBNull(Container.DataItem("ITN_PRATE")), 0, FormatNumber(CDbl(Container.DataItem("ITN_PRATE")), CInt(hidRateRound.Value.Trim()), TriState.UseDefault, TriState.UseDefault, TriState.False)), System.Globalization.CultureInfo.CurrentCulture)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control272() As System.Web.UI.DataBoundLiteralControl
+        Dim result As System.Web.UI.DataBoundLiteralControl
+        Dim newControl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(6, 5)
+        newControl.TemplateControl = Me
+        newControl.SetStaticString(0, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""padding-left: 3%;"">" & vbCrLf & "                                                    ")
+        newControl.SetStaticString(1, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    ")
+        newControl.SetStaticString(2, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    <div id=""DivCancel"" title=""Cancelled"" class=""cancel Legend LGShadow"" style='")
+        newControl.SetStaticString(3, "'>" & vbCrLf & "                                                        CN" & vbCrLf & "                                                    </div>" & vbCrLf & "                                                    <div id=""DivVerification"" title=""Verified"" class=""verified Legend LGShadow"" style='")
+        newControl.SetStaticString(4, "'>" & vbCrLf & "                                                        VR" & vbCrLf & "                                                    </div>" & vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    <div id=""DivCancelled"" title=""Cancel"" style='")
+        newControl.SetStaticString(5, "'>" & vbCrLf & "                                                        ")
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBind__control272
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBind__control272(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("STC_DESC"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, System.Convert.ToString(Container.DataItem("USC_NAME"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, System.Convert.ToString(IIf(Container.DataItem("STC_CANCEL") = "Y", "display:block;cursor: pointer", "display:none;cursor: pointer"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(3, System.Convert.ToString(IIf(Container.DataItem("verified") = "Y", "display:block;cursor: pointer", "display:none;cursor: pointer"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(4, System.Convert.ToString(IIf(Container.DataItem("STC_CANCEL") = "Y" Or Container.DataItem("verified") = "Y", "display:none;", ""), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control273() As System.Web.UI.WebControls.ImageButton
+        Dim result As System.Web.UI.WebControls.ImageButton
+        Dim newControl As System.Web.UI.WebControls.ImageButton = New System.Web.UI.WebControls.ImageButton()
+        newControl.TemplateControl = Me
+        newControl.ApplyStyleSheetSkin(Me)
+        newControl.ID = "imgView"
+        newControl.ImageUrl = "../Img/Clear.png"
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("Class", "NewButton")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "padding: 1px;")
+        newControl.CommandName = "Delete"
+        newControl.ToolTip = "Cancel"
+        AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control273
+        result = newControl
+        Return result
+    End Function
+
+    Public Sub __DataBinding__control273(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As System.Web.UI.WebControls.ImageButton = CType(sender, System.Web.UI.WebControls.ImageButton)
+        Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        target.CommandArgument = System.Convert.ToString(Container.DataItem("ST_SLNO"), System.Globalization.CultureInfo.CurrentCulture)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlSpan1() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("span")
+        Span1 = newControl
+        newControl.ID = "Span1"
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "UserName")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; margin-left: 10px; padding-right: 25px;")
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl("From"))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControltxtFrmDate() As System.Web.UI.HtmlControls.HtmlInputText
+        Dim result As System.Web.UI.HtmlControls.HtmlInputText
+        Dim newControl As System.Web.UI.HtmlControls.HtmlInputText = New System.Web.UI.HtmlControls.HtmlInputText()
+        txtFrmDate = newControl
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 8.5%;")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("onclick", "javascript: NewCal1('txtFrmDate', 'ddmmyyyy')")
+        newControl.ID = "txtFrmDate"
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "")
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlSpan2() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("span")
+        Span2 = newControl
+        newControl.ID = "Span2"
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "UserName")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; margin-left: 10px; padding-right: 25px;")
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl("To"))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControltxtToDate() As System.Web.UI.HtmlControls.HtmlInputText
+        Dim result As System.Web.UI.HtmlControls.HtmlInputText
+        Dim newControl As System.Web.UI.HtmlControls.HtmlInputText = New System.Web.UI.HtmlControls.HtmlInputText()
+        txtToDate = newControl
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 8.5%;")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("onclick", "javascript: NewCal1('txtToDate', 'ddmmyyyy')")
+        newControl.ID = "txtToDate"
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "")
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnSearchHistory() As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
+        btnSearchHistory = newButton
+        newButton.ID = "btnSearchHistory"
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("class", "NewButton")
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("tabindex", "3")
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
+        newButton.Value = "Show"
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 1px; margin-left: 5px; height: 30px; width: 100px;")
+        result = newButton
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnCloseRemarks() As System.Web.UI.WebControls.ImageButton
+        Dim result As System.Web.UI.WebControls.ImageButton
+        Dim newButton As System.Web.UI.WebControls.ImageButton = New System.Web.UI.WebControls.ImageButton()
+        btnCloseRemarks = newButton
+        newButton.ApplyStyleSheetSkin(Me)
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "border:none !important;margin-top:2px;margin-left:2px")
+        newButton.ID = "btnCloseRemarks"
+        newButton.ImageUrl = "../Img/whiteclose.png"
+        result = newButton
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControldivNilStockBatches() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        divNilStockBatches = newControl
+        newControl.TemplateControl = Me
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 99%; margin-top: 0.2%; color: #000; max-height: 415px; padding: 5px;   background-color:white; overflow-y: auto;display: none;")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "LGBorder")
+        newControl.ID = "divNilStockBatches"
+        Dim nilStockRepeater As System.Web.UI.WebControls.Repeater
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            "))
+        nilStockRepeater = __BuildControlRptNilStock()
+        parser.AddParsedSubObject(nilStockRepeater)
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnDrawTable() As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
+        Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
+        btnDrawTable = newButton
+        newButton.TemplateControl = Me
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
+        newButton.ID = "btnDrawTable"
+        newButton.Value = "Btndummy"
+        CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none;")
+        result = newButton
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControldivNilStock() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        divNilStock = newControl
+        newControl.TemplateControl = Me
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 99%; margin-top: 0.2%; color: #000; max-height: 415px; padding: 5px; overflow-y: auto; display: none;")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "LGBorder")
+        newControl.ID = "divNilStock"
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlhdnReopenAdjDialog() As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        hdnReopenAdjDialog = newControl
+        newControl.TemplateControl = Me
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        newControl.ID = "hdnReopenAdjDialog"
+        newControl.Value = "N"
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControldivBackground() As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
+        Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        divBackground = newControl
+        newControl.TemplateControl = Me
+        newControl.Visible = False
+        newControl.ID = "divBackground"
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display:none;")
+        CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "BGDiv")
+        Dim parser As System.Web.UI.IParserAccessor = newControl
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    "))
+        result = newControl
+        Return result
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control264(ByVal __ctrl As System.Web.UI.Control)
         ' Builds one history row. The order of the AddParsedSubObject calls is the order of the
         ' row's HTML. The data-bound literals get their text when the row is data bound.

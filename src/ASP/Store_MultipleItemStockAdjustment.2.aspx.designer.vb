@@ -10,46 +10,6 @@ Namespace ASP
 Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     Inherits Global.Store_MultipleItemStockAdjustment
 
-    Protected WithEvents RptrAdjustItem As Global.System.Web.UI.WebControls.Repeater
-
-    Protected WithEvents btnBatchClose As Global.System.Web.UI.WebControls.ImageButton
-
-    Protected WithEvents hdnItemName As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents divBatchHead As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    Protected WithEvents divDetails As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    Protected WithEvents hdnBatchId As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hidQtyRound As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hidRateRound As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hidBatchReq As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchItCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchItcSlNo As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchDocNo As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchDocDate As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchDocType As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchStrip As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchPack As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchMrpType As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchPurType As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnItnOriginalMrp As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    Protected WithEvents hdnBatchrequired As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control110(__ctrl As Control)
         Dim parser As IParserAccessor = __ctrl
@@ -111,7 +71,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""visibility:hidden;"">" & vbCrLf & "                                        <div id='divFootBatch' style=""display: none;"">" & vbCrLf & "                                            "))
         rptrFootBatch = __BuildControl__control75()
         parser.AddParsedSubObject(rptrFootBatch)
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </div>" & vbCrLf & "                                    </td>" & vbCrLf & "                                </tr>" & vbCrLf & "                                </table></tbody>" & vbCrLf & "                            "))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </div>" & vbCrLf & "                                    </td>" & vbCrLf & "                                </tr>" & vbCrLf & "                                </tbody></table>" & vbCrLf & "                            "))
     End Sub
 
     <DebuggerNonUserCode()>

@@ -7,6 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Inherits Global.Store_MultipleItemStockAdjustment
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' The three shared fields are filled once and then reused by every instance of this page

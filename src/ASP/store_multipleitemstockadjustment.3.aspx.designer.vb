@@ -5,33 +5,6 @@ Namespace ASP
 Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     Inherits Global.Store_MultipleItemStockAdjustment
 
-    '''<summary>
-    '''btnNillBatch control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents btnNillBatch As Global.System.Web.UI.HtmlControls.HtmlInputButton
-
-    '''<summary>
-    '''btnAddBatchDetails control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents btnAddBatchDetails As Global.System.Web.UI.HtmlControls.HtmlInputButton
-
-    '''<summary>
-    '''divBatchDetails control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divBatchDetails As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     <Global.System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnNillBatch() As Global.System.Web.UI.HtmlControls.HtmlInputButton
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputButton = New Global.System.Web.UI.HtmlControls.HtmlInputButton()
