@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts the site on 127.0.0.1:${PORT:-8080}: fastcgi-mono-server4 on 127.0.0.1:${FASTCGI_PORT:-9000}
 # behind nginx. The site root is src/ (web.config, bin/App.dll); build it first (see README).
-# Creates src/App_Data/store.db from the shipped SQL when it is absent. "./start.sh stop" stops both.
+# Copies jQuery from node_modules (npm ci) into src/Scripts. Creates src/App_Data/store.db from the shipped SQL when it is absent. "./start.sh stop" stops both.
 set -euo pipefail
 cd "$(dirname "$0")"
 root=$PWD
@@ -18,6 +18,9 @@ stop() {
 }
 if [ "${1:-}" = stop ]; then stop; exit 0; fi
 stop
+
+mkdir -p "$site/Scripts"
+cp node_modules/jquery/dist/jquery.min.js "$site/Scripts/jquery.min.js"
 
 if [ ! -f "$site/App_Data/store.db" ]; then
   cat "$site/App_Data/schema.sql" "$site/App_Data/seed.sql" | sqlite3 "$site/App_Data/store.db"

@@ -1807,6 +1807,33 @@ Partial Class Store_MultipleItemStockAdjustment
     End Sub
 
     ''' <summary>
+    ''' Page methods of the entry fields' lookups: each answers the rows whose text contains the
+    ''' search text, as name/value objects.
+    ''' </summary>
+    <System.Web.Services.WebMethod()>
+    Public Shared Function GetItems(ByVal searchText As String) As List(Of Dictionary(Of String, Object))
+        Return LookupRows(New PharmacyStoreBLL().GetItems(searchText))
+    End Function
+
+    <System.Web.Services.WebMethod()>
+    Public Shared Function GetSuppliers(ByVal searchText As String) As List(Of Dictionary(Of String, Object))
+        Return LookupRows(New PharmacyStoreBLL().GetSuppliers(searchText))
+    End Function
+
+    <System.Web.Services.WebMethod()>
+    Public Shared Function GetTaxes(ByVal searchText As String) As List(Of Dictionary(Of String, Object))
+        Return LookupRows(New PharmacyStoreBLL().GetTax(searchText))
+    End Function
+
+    Private Shared Function LookupRows(ByVal table As Data.DataTable) As List(Of Dictionary(Of String, Object))
+        Dim rows As New List(Of Dictionary(Of String, Object))
+        For Each row As Data.DataRow In table.Rows
+            rows.Add(table.Columns.Cast(Of Data.DataColumn)().ToDictionary(Function(c) c.ColumnName, Function(c) row(c)))
+        Next
+        Return rows
+    End Function
+
+    ''' <summary>
     ''' Converts a quantity to base units, or a rate to a per-unit rate. Type B multiplies or
     ''' divides by both PcakQty and BoxQty, P by PcakQty only, and N leaves the value as it is. Any
     ''' other type, including blank, gives 0, and the type match is case-sensitive. Pack and strip

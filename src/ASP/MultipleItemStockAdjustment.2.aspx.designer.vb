@@ -441,6 +441,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __parser.AddParsedSubObject(listItem2)
         listItem3 = __BuildControl__control140()
         __parser.AddParsedSubObject(listItem3)
+        ' Mono's HtmlSelect empties its items whenever it is data bound, as every repeater row is;
+        ' binding it to its own options keeps them.
+        __ctrl.DataSource = New System.Web.UI.WebControls.ListItem() {listItem1, listItem2, listItem3}
+        __ctrl.DataTextField = "Text"
+        __ctrl.DataValueField = "Value"
 
         Return __ctrl
     End Function
@@ -538,6 +543,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __parser.AddParsedSubObject(listItem2)
         listItem3 = __BuildControl__control145()
         __parser.AddParsedSubObject(listItem3)
+        ' Mono's HtmlSelect empties its items whenever it is data bound, as every repeater row is;
+        ' binding it to its own options keeps them.
+        __ctrl.DataSource = New System.Web.UI.WebControls.ListItem() {listItem1, listItem2, listItem3}
+        __ctrl.DataTextField = "Text"
+        __ctrl.DataValueField = "Value"
 
         Return __ctrl
     End Function

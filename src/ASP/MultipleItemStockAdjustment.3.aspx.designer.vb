@@ -150,6 +150,11 @@ Namespace ASP
             parser.AddParsedSubObject(secondItem)
             thirdItem = __BuildControl__control194()
             parser.AddParsedSubObject(thirdItem)
+            ' Mono's HtmlSelect empties its items whenever it is data bound, as the footer is;
+            ' binding it to its own options keeps them.
+            selectBox.DataSource = New ListItem() {firstItem, secondItem, thirdItem}
+            selectBox.DataTextField = "Text"
+            selectBox.DataValueField = "Value"
             result = selectBox
             Return result
         End Function
@@ -242,6 +247,11 @@ Namespace ASP
             parser.AddParsedSubObject(secondItem)
             thirdItem = __BuildControl__control201()
             parser.AddParsedSubObject(thirdItem)
+            ' Mono's HtmlSelect empties its items whenever it is data bound, as the footer is;
+            ' binding it to its own options keeps them.
+            selectBox.DataSource = New ListItem() {firstItem, secondItem, thirdItem}
+            selectBox.DataTextField = "Text"
+            selectBox.DataValueField = "Value"
             result = selectBox
             Return result
         End Function

@@ -47,6 +47,17 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return Query("PackStrip", "SELECT ITN_PACK AS itn_pack, ITN_STRIP AS itn_strip FROM MST_ITEM WHERE IT_CODE = @it", "@it", itemCode)
         End Function
 
+        ''' <summary>The items whose name, alias or category contains the text, for the item lookup.</summary>
+        Public Function GetItems(ByVal searchText As String) As DataTable
+            Return Query("Items", "SELECT i.IT_CODE, i.ITC_DESC, i.ITC_ALIAS, i.CAT_CODE, c.CAT_DESC FROM MST_ITEM i JOIN MST_CATEGORY c ON c.CAT_CODE = i.CAT_CODE" &
+                " WHERE i.ITC_DESC LIKE @f OR i.ITC_ALIAS LIKE @f OR c.CAT_DESC LIKE @f ORDER BY i.ITC_DESC", "@f", "%" & searchText & "%")
+        End Function
+
+        ''' <summary>The suppliers whose code or name contains the text, for the supplier lookup.</summary>
+        Public Function GetSuppliers(ByVal searchText As String) As DataTable
+            Return Query("Suppliers", "SELECT SU_CODE, SUC_NAME FROM MST_SUPPLIER WHERE SU_CODE LIKE @f OR SUC_NAME LIKE @f ORDER BY SUC_NAME", "@f", "%" & searchText & "%")
+        End Function
+
         ''' <summary>The taxes whose code or description contains the text; all of them for "".</summary>
         Public Function GetTax(ByVal searchText As String) As DataTable
             Return Query("Tax", "SELECT TX_CODE, TXC_DESC, TXN_SALETAXPER FROM MST_TAX WHERE TX_CODE LIKE @f OR TXC_DESC LIKE @f ORDER BY TX_CODE", "@f", "%" & searchText & "%")
