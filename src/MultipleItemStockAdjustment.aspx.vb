@@ -16,19 +16,19 @@ Partial Class Store_MultipleItemStockAdjustment
 
     ''' <summary>
     ''' Number of decimal places used for rates in QtyAndRateTypeConvertion. It is assigned in
-    ''' Page_Load on the first, non-postback request.
+    ''' Page_Load on every request.
     ''' </summary>
     Public InveDecimal As Integer
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The session is checked before any Session value below is read.
         _genfun.CheckSession()
         Dim _PharmacyStoreBLL = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL
+        ' Both tables must return a row. The Rows(0) reads here are outside any Try, so an
+        ' empty result fails the page load.
+        Dim dtInvSettings As Data.DataTable = _PharmacyStoreBLL.GetInventorySettingsForHospital()
+        InveDecimal = dtInvSettings.Rows(0).Item("HON_INVENTORYDECIMAL")
         If Not Page.IsPostBack Then
-            ' Both tables must return a row. The Rows(0) reads here are outside any Try, so an
-            ' empty result fails the page load.
-            Dim dtInvSettings As Data.DataTable = _PharmacyStoreBLL.GetInventorySettingsForHospital()
             Dim dtStkAdjParam As Data.DataTable = _PharmacyStoreBLL.GetGRNbasedParameters(Session("StoreCounter"))
-            InveDecimal = dtInvSettings.Rows(0).Item("HON_INVENTORYDECIMAL")
             getHosptSetting()
             LoadPageInitData()
             initializeRepeater()
