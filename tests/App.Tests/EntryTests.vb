@@ -24,11 +24,12 @@ Public Class EntryTests
         Return name.Substring(0, name.Length - "hdnBatch".Length)
     End Function
 
-    ''' <summary>The batch's stock in the store as the dialog shows it, or Nothing when it is not listed.</summary>
+    ''' <summary>The batch's stock in the store as the dialog shows it, over all its stock rows, or Nothing when it is not listed.</summary>
     Friend Shared Function Stock(ByVal itemCode As String, ByVal itemName As String, ByVal batch As String) As Double?
         Dim page = OpenItem(itemCode, itemName)
-        If Not page.DialogBatches().Contains(batch) Then Return Nothing
-        Return Double.Parse(page.Fields(Row(page, batch) & "txtQty"), CultureInfo.InvariantCulture)
+        Dim rows = page.Fields.Where(Function(f) Regex.IsMatch(f.Key, "^rptBatchdetails\$ctl\d+\$hdnBatch$") AndAlso f.Value = batch).ToList()
+        If rows.Count = 0 Then Return Nothing
+        Return rows.Sum(Function(f) Double.Parse(page.Fields(f.Key.Replace("hdnBatch", "txtQty")), CultureInfo.InvariantCulture))
     End Function
 
     ''' <summary>Fills the dialog's entry row with a valid new batch.</summary>

@@ -96,7 +96,7 @@ Public Class PageClient
             If Not extra.ContainsKey(field.Key) Then form.Add(field)
         Next
         form.AddRange(extra)
-        Dim body = String.Join("&", form.Select(Function(f) Uri.EscapeDataString(f.Key) & "=" & Uri.EscapeDataString(If(f.Value, ""))))
+        Dim body = String.Join("&", form.Select(Function(f) Web.HttpUtility.UrlEncode(f.Key) & "=" & Web.HttpUtility.UrlEncode(If(f.Value, ""))))
         Dim response = _client.PostAsync(PagePath, New StringContent(body, Text.Encoding.UTF8, "application/x-www-form-urlencoded")).Result
         If response.StatusCode <> HttpStatusCode.OK Then Throw New InvalidOperationException("postback answered " & response.StatusCode.ToString())
         Load(response.Content.ReadAsStringAsync().Result)
