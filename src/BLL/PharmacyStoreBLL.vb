@@ -73,7 +73,6 @@ Namespace Cylaza.Mediware.CAS.Domain
             Using connection As SqliteConnection = Open(), transaction As SqliteTransaction = connection.BeginTransaction()
                 Dim now As String = DateTime.Now.ToString(DbDate, CultureInfo.InvariantCulture)
                 For Each line As StoreStockAdjustmentDto In lines
-                    If Not (line.Qty > 0) OrElse Double.IsInfinity(line.PurRate) OrElse Double.IsNaN(line.PurRate) Then Return False
                     If line.ItemType <> "E" AndAlso (line.ItemType <> "S" OrElse line.ItcNew <> "O") Then Return False
                     Dim expiry As Object = If(line.ItemExpDate = Date.MinValue, Nothing, line.ItemExpDate.ToString(DbDate, CultureInfo.InvariantCulture))
                     Dim docNo As String = If(line.ItemDocNo, "").Trim()
@@ -108,19 +107,19 @@ Namespace Cylaza.Mediware.CAS.Domain
             Dim first, last As Date
             Dim valid As Boolean = Date.TryParseExact(fromDate, "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, first) And
                                    Date.TryParseExact(toDate, "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, last)
-            Return Query("History", "SELECT a.ST_SLNO, a.IT_CODE, a.IT_CODE AS ITC_itemcode, a.ITC_DOCNO, a.ITC_DOCTYPE, a.STD_DATE, i.ITC_DESC, i.MCC_BATCHRQD, a.ITC_BATCHNO, a.ITC_TYPE, a.ITN_QTY, a.ITN_PRATE, a.STC_DESC, COALESCE(u.USC_NAME, a.STC_USER) AS USC_NAME, a.STC_CANCEL, 'N' AS verified" &
+            Return Query("History", "SELECT a.ST_SLNO, a.IT_CODE, a.ITC_DOCNO, a.ITC_DOCTYPE, a.STD_DATE, i.ITC_DESC, i.MCC_BATCHRQD, a.ITC_BATCHNO, a.ITC_TYPE, a.ITN_QTY, a.ITN_PRATE, a.STC_DESC, COALESCE(u.USC_NAME, a.STC_USER) AS USC_NAME, a.STC_CANCEL, 'N' AS verified" &
                 " FROM INV_STOCK_ADJ a JOIN MST_ITEM i ON i.IT_CODE = a.IT_CODE LEFT JOIN MST_USER u ON u.USC_CODE = a.STC_USER" &
                 " WHERE @valid = 1 AND a.ST_CODE = @st AND a.STD_DATE >= @from AND a.STD_DATE < @to AND (@f = '' OR a.IT_CODE = @f) ORDER BY a.ST_SLNO DESC",
                 "@valid", If(valid, 1, 0), "@st", storeCode, "@from", first.ToString(DbDate, CultureInfo.InvariantCulture), "@to", last.AddDays(1).ToString(DbDate, CultureInfo.InvariantCulture), "@f", If(filter, ""))
         End Function
 
         Public Function GetStockAdjustmentByID(ByVal stkAdjSlNo As String, ByVal storeCode As String) As DataTable
-            Return Query("Adjustment", "SELECT ST_SLNO, IT_CODE, ITC_NEW, ITC_TYPE, ITC_DOCNO, ITC_DOCTYPE, ITC_SLNO, ITN_QTY, STC_CANCEL FROM INV_STOCK_ADJ WHERE ST_SLNO = @id AND ST_CODE = @st", "@id", stkAdjSlNo.Trim(), "@st", storeCode)
+            Return Query("Adjustment", "SELECT IT_CODE, ITC_NEW, ITC_DOCNO, ITC_DOCTYPE, ITN_QTY FROM INV_STOCK_ADJ WHERE ST_SLNO = @id AND ST_CODE = @st", "@id", stkAdjSlNo.Trim(), "@st", storeCode)
         End Function
 
         ''' <summary>The item's stock rows of one document in the store.</summary>
         Public Function GetItemDetailsByItemCode_DocNo_DocType(ByVal itemCode As Object, ByVal docNo As Object, ByVal docType As Object, ByVal storeCode As String) As DataTable
-            Return Query("ItemDocument", "SELECT ITN_QTY, ITC_SLNO, ITC_BATCHNO FROM INV_STOCK WHERE ST_CODE = @st AND IT_CODE = @it AND ITC_DOCNO = @docno AND ITC_DOCTYPE = @doctype ORDER BY ITC_SLNO",
+            Return Query("ItemDocument", "SELECT ITN_QTY FROM INV_STOCK WHERE ST_CODE = @st AND IT_CODE = @it AND ITC_DOCNO = @docno AND ITC_DOCTYPE = @doctype ORDER BY ITC_SLNO",
                 "@st", storeCode, "@it", itemCode, "@docno", Convert.ToString(docNo).Trim(), "@doctype", docType)
         End Function
 
