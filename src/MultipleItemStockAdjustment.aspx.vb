@@ -1212,6 +1212,12 @@ Partial Class Store_MultipleItemStockAdjustment
                     dtfoor.AcceptChanges()
                     RptrAdjustItem.DataSource = dtfoor
                     RptrAdjustItem.DataBind()
+                    ' The DataBind recreates every nested batch repeater empty, so each remaining
+                    ' item's RptrAdjBatch is rebound from its own BatchDetails, in row order.
+                    For Each items As RepeaterItem In RptrAdjustItem.Items
+                        CType(items.FindControl("RptrAdjBatch"), Repeater).DataSource = CType(dtfoor.Rows(items.ItemIndex)("BatchDetails"), Data.DataTable)
+                        CType(items.FindControl("RptrAdjBatch"), Repeater).DataBind()
+                    Next
                 Case "EditBatch"
                     ' hdnTempItemCode tells btnAddBatchDetails to write the batches back into this
                     ' item's row instead of into the footer.

@@ -171,6 +171,7 @@ Public Class EntryTests
 
     <Fact>
     Public Sub ItemGridAddsEditsDeletesAndClearsItems()
+        Dim amoxicillin = Stock("I002", "Amoxicillin 250mg Capsule", "AMX2402")
         Dim page = PageClient.SignIn()
         page.Set("hdnFootItCode", "I003")
         page.Set("txt_Item", "Cough Syrup 100ml")
@@ -196,6 +197,12 @@ Public Class EntryTests
 
         page.Click("RptrAdjustItem$ctl01$btnDelete")
         Assert.Equal({"I002"}, page.GridItems())
+        ' The item that stays keeps its batch and quantity, and saving files it (1 pack of 10).
+        Assert.Equal("AMX2402", page.Fields("RptrAdjustItem$ctl01$RptrAdjBatch$ctl01$hdnBatch"))
+        Assert.Equal(1.0, Double.Parse(page.Fields("RptrAdjustItem$ctl01$RptrAdjBatch$ctl01$txtPQty"), CultureInfo.InvariantCulture))
+        page.PostBack("btSave")
+        Assert.True(page.Shows("Info", "Data Saved"))
+        Assert.Equal(amoxicillin + 10, Stock("I002", "Amoxicillin 250mg Capsule", "AMX2402"))
 
         page.Set("hdnFootItCode", "I004")
         page.Set("txt_Item", "Cotton Roll 500g")
