@@ -28,6 +28,7 @@ fi
 
 cat > "$run/nginx.conf" <<CONF
 daemon off;
+user $(id -un);
 pid $run/nginx.pid;
 error_log $run/nginx-error.log;
 events { worker_connections 64; }
