@@ -128,7 +128,7 @@ Partial Class Store_MultipleItemStockAdjustment
             ' Every footer lookup in this page depends on the repeater having a footer template.
             If rptBatchdetails.Items.Count <= 0 Then
                 _genfun.RunScript(Me, "ShowError('Warning','Must add atleast one batch details ');", True)
-                CType(rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtBatch"), HtmlInputText).Focus()
+                CType(rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootBatch"), HtmlInputText).Focus()
                 Exit Sub
             End If
 
@@ -661,7 +661,7 @@ Partial Class Store_MultipleItemStockAdjustment
                                     CType(.FindControl("txtFootQty"), HtmlInputText).Value = CType(rptBatchdetails.Items.Item(i).FindControl("txtQty"), HtmlInputText).Value
                                     CType(.FindControl("txtFootRate"), HtmlInputText).Value = CType(rptBatchdetails.Items.Item(i).FindControl("txtRate"), HtmlInputText).Value
                                     CType(.FindControl("txtFootMRP"), HtmlInputText).Value = CType(rptBatchdetails.Items.Item(i).FindControl("txtMRP"), HtmlInputText).Value
-                                    CType(.FindControl("ddlFootAdjustType"), DropDownList).SelectedItem.Value = CType(rptBatchdetails.Items.Item(i).FindControl("ddlAdjustType"), DropDownList).SelectedItem.Value
+                                    CType(.FindControl("ddlFootAdjustType"), DropDownList).SelectedValue = CType(rptBatchdetails.Items.Item(i).FindControl("ddlAdjustType"), DropDownList).SelectedItem.Value
                                     CType(.FindControl("txtFootPQty"), HtmlInputText).Value = CType(rptBatchdetails.Items.Item(i).FindControl("txtPQty"), HtmlInputText).Value
                                     CType(.FindControl("txtFootTax"), HtmlInputText).Value = CType(rptBatchdetails.Items.Item(i).FindControl("txtTax"), HtmlInputText).Value
                                     CType(.FindControl("txtFootRemarks"), HtmlTextArea).Value = CType(rptBatchdetails.Items.Item(i).FindControl("txtRemarks"), HtmlInputText).Value
@@ -1107,6 +1107,8 @@ Partial Class Store_MultipleItemStockAdjustment
                             dtRowFoor("BatchDetails") = dtbatchFootMain
                             dtFoor.Rows.Add(dtRowFoor)
                         End If
+                        ' An edit ends here, so the next AddBatch treats its item as new.
+                        hdnmode.Value = ""
                     End With
                     dtFoor.AcceptChanges()
                     RptrAdjustItem.DataSource = dtFoor
@@ -1134,6 +1136,7 @@ Partial Class Store_MultipleItemStockAdjustment
                                 If e.CommandArgument <> CType(.Items().Item(m).FindControl("hdnItCode"), HtmlInputHidden).Value Then
                                     dtRowFoor = dtfoor.NewRow
                                     dtFooterRow = dtFooterRow + 1
+                                    dtRowFoor("SlNo") = dtFooterRow
                                     dtRowFoor("CatCode") = CType(.Items().Item(m).FindControl("hdnCatCode"), HtmlInputHidden).Value
                                     dtRowFoor("ItemCode") = CType(.Items().Item(m).FindControl("hdnItCode"), HtmlInputHidden).Value
                                     dtRowFoor("Item") = CType(.Items().Item(m).FindControl("hdnItName"), HtmlInputHidden).Value
@@ -1575,13 +1578,13 @@ Partial Class Store_MultipleItemStockAdjustment
                 'ROW MRP VALIDATION  .
                 If CType(rptBatchdetails.Items.Item(i).FindControl("txtMRP"), HtmlInputText).Value.Trim.Length = 0 Then
                     _genfun.RunScript(Me, "ShowError('Warning','Item MRP cannot be Blank');", False)
-                    CType(RpTrrow.FindControl("txtMRP"), HtmlInputText).Focus()
+                    CType(rptBatchdetails.Items.Item(i).FindControl("txtMRP"), HtmlInputText).Focus()
                     Exit Sub
                 End If
                 'ROW MRP VALIDATION  .
                 If Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtMrp"), HtmlInputText).Value) = 0 Then
                     _genfun.RunScript(Me, "ShowError('Warning','Item MRP should be greater than Zero ');", False)
-                    CType(RpTrrow.FindControl("txtMrp"), HtmlInputText).Focus()
+                    CType(rptBatchdetails.Items.Item(i).FindControl("txtMrp"), HtmlInputText).Focus()
                     Exit Sub
                 End If
 

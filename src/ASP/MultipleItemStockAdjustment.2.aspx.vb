@@ -434,9 +434,8 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newControl.ID = "divcontent"
         Dim historyRepeater As System.Web.UI.WebControls.Repeater
         Dim parser As System.Web.UI.IParserAccessor = newControl
-        ' The history area has a fixed height with overflow hidden. Rows beyond 389px are cut off
-        ' rather than scrolled.
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                <div style=""height: 389px; overflow:hidden; width: 100%; margin-top: 20px;"">" & vbCrLf & "                                    "))
+        ' The history area has a fixed height. Rows beyond 389px are scrolled to.
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                <div style=""height: 389px; overflow:auto; width: 100%; margin-top: 20px;"">" & vbCrLf & "                                    "))
         historyRepeater = __BuildControlrptStockAdjustmentHistory()
         parser.AddParsedSubObject(historyRepeater)
         ' The markup after the repeater comes from the page resource at this offset and length,

@@ -197,12 +197,18 @@ Public Class EntryTests
 
         page.Click("RptrAdjustItem$ctl01$btnDelete")
         Assert.Equal({"I002"}, page.GridItems())
-        ' The item that stays keeps its batch and quantity, and saving files it (1 pack of 10).
+        ' The item that stays keeps its batch and quantity.
         Assert.Equal("AMX2402", page.Fields("RptrAdjustItem$ctl01$RptrAdjBatch$ctl01$hdnBatch"))
         Assert.Equal(1.0, Double.Parse(page.Fields("RptrAdjustItem$ctl01$RptrAdjBatch$ctl01$txtPQty"), CultureInfo.InvariantCulture))
+        ' After a delete the remaining item can still be edited: 2 packs of 10 are saved.
+        page.Click("RptrAdjustItem$ctl01$btnViewBatch")
+        page.Fields(Row(page, "AMX2402") & "txtPQty") = "2"
+        AddToGrid(page)
+        Assert.False(page.Shows("Warning", "Request Item Already Added"))
+        Assert.Equal({"I002"}, page.GridItems())
         page.PostBack("btSave")
         Assert.True(page.Shows("Info", "Data Saved"))
-        Assert.Equal(amoxicillin + 10, Stock("I002", "Amoxicillin 250mg Capsule", "AMX2402"))
+        Assert.Equal(amoxicillin + 20, Stock("I002", "Amoxicillin 250mg Capsule", "AMX2402"))
 
         page.Set("hdnFootItCode", "I004")
         page.Set("txt_Item", "Cotton Roll 500g")
