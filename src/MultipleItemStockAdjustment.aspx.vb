@@ -1530,8 +1530,6 @@ Partial Class Store_MultipleItemStockAdjustment
             dtFootbatch.Columns.Add("SAVED")
             dtFootbatch.Columns.Add("REMOVED")
 
-            Dim RpTrrow As Control
-            RpTrrow = RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0)
 
 
             ' The posted dialog rows are rebuilt first, with the same rate and MRP checks as
@@ -1590,7 +1588,6 @@ Partial Class Store_MultipleItemStockAdjustment
 
                 dtFootbatch.Rows.Add(dtRow)
             Next
-            RpTrrow = Nothing
 
             With RptNilStock
 
