@@ -3,7 +3,6 @@ Imports System.Math
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web
-Imports CAS.Common.BLL.StoreCommon
 Namespace ASP
 Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     Inherits Store_MultipleItemStockAdjustment
