@@ -185,157 +185,157 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __parser.AddParsedSubObject(__ctrl2)
         ' Only whitespace sits between the hidden inputs. Hidden inputs take no space on the page,
         ' so these literals add nothing visible.
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl3 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control115
         __parser.AddParsedSubObject(__ctrl3)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl4 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control116
         __parser.AddParsedSubObject(__ctrl4)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl5 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control117
         __parser.AddParsedSubObject(__ctrl5)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl6 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control118
         __parser.AddParsedSubObject(__ctrl6)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl7 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control119
         __parser.AddParsedSubObject(__ctrl7)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl8 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control120
         __parser.AddParsedSubObject(__ctrl8)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl9 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control121
         __parser.AddParsedSubObject(__ctrl9)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl10 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control122
         __parser.AddParsedSubObject(__ctrl10)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl11 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control123
         __parser.AddParsedSubObject(__ctrl11)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl12 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control124
         __parser.AddParsedSubObject(__ctrl12)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl13 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control125
         __parser.AddParsedSubObject(__ctrl13)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        " & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        " & vbCrLf & "                                                        "))
 
         Dim __ctrl14 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control126
         __parser.AddParsedSubObject(__ctrl14)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl15 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control127
         __parser.AddParsedSubObject(__ctrl15)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl16 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control128
         __parser.AddParsedSubObject(__ctrl16)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl17 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control129
         __parser.AddParsedSubObject(__ctrl17)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl18 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control130
         __parser.AddParsedSubObject(__ctrl18)
         ' This literal closes the cell holding the hidden fields and opens the first visible,
         ' left-aligned cell. Any hidden field added to the row belongs above this point.
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: left;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: left;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl19 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control131
         __parser.AddParsedSubObject(__ctrl19)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: left;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: left;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl20 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control132
         __parser.AddParsedSubObject(__ctrl20)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                                                        "))
 
         Dim __ctrl21 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control133
         __parser.AddParsedSubObject(__ctrl21)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: left;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: left;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl22 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control134
         __parser.AddParsedSubObject(__ctrl22)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: left;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: left;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl23 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control135
         __parser.AddParsedSubObject(__ctrl23)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl24 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control136
         __parser.AddParsedSubObject(__ctrl24)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl25 As System.Web.UI.HtmlControls.HtmlSelect = Me.__BuildControl__control137
         __parser.AddParsedSubObject(__ctrl25)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td> " & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td> " & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl26 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control141
         __parser.AddParsedSubObject(__ctrl26)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl27 As System.Web.UI.HtmlControls.HtmlSelect = Me.__BuildControl__control142
         __parser.AddParsedSubObject(__ctrl27)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl28 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control146
         __parser.AddParsedSubObject(__ctrl28)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
 
         Dim __ctrl29 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control147
         __parser.AddParsedSubObject(__ctrl29)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl30 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control148
         __parser.AddParsedSubObject(__ctrl30)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: left;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: left;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl31 As System.Web.UI.WebControls.DropDownList = Me.__BuildControl__control149
         __parser.AddParsedSubObject(__ctrl31)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td style=""text-" & _
-                                "align: right;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td style=""text-" & _
+                                "align: right;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl32 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control153
         __parser.AddParsedSubObject(__ctrl32)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "" & ChrW(13) & ChrW(10) & "                                                    <td " & _
-                                "style=""text-align: left;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & vbCrLf & "                                                    <td " & _
+                                "style=""text-align: left;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl33 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control154
         __parser.AddParsedSubObject(__ctrl33)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td cla" & _
-                                "ss="""" style=""text-align: center;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td cla" & _
+                                "ss="""" style=""text-align: center;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl34 As System.Web.UI.WebControls.ImageButton = Me.__BuildControl__control155
         __parser.AddParsedSubObject(__ctrl34)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                    <td cla" & _
-                                "ss="""" style=""text-align: center;"">" & ChrW(13) & ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                    <td cla" & _
+                                "ss="""" style=""text-align: center;"">" & vbCrLf & "                                                        "))
 
         Dim __ctrl35 As System.Web.UI.WebControls.ImageButton = Me.__BuildControl__control156
         __parser.AddParsedSubObject(__ctrl35)
         ' Closes the delete button's cell and the table row itself.
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    </td>" & ChrW(13) & ChrW(10) & "                                                </tr>" & ChrW(13) & ChrW(10) & "                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </td>" & vbCrLf & "                                                </tr>" & vbCrLf & "                                        "))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
@@ -560,83 +560,83 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "")
 
         Dim __parser As System.Web.UI.IParserAccessor = __BuildControlTree
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl36 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control161
         __parser.AddParsedSubObject(__ctrl36)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl37 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control162
         __parser.AddParsedSubObject(__ctrl37)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl38 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control163
         __parser.AddParsedSubObject(__ctrl38)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl39 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control164
         __parser.AddParsedSubObject(__ctrl39)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl40 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control165
         __parser.AddParsedSubObject(__ctrl40)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl41 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control166
         __parser.AddParsedSubObject(__ctrl41)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl42 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control167
         __parser.AddParsedSubObject(__ctrl42)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl43 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control168
         __parser.AddParsedSubObject(__ctrl43)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl44 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control169
         __parser.AddParsedSubObject(__ctrl44)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl45 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control170
         __parser.AddParsedSubObject(__ctrl45)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl46 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control171
         __parser.AddParsedSubObject(__ctrl46)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl47 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control172
         __parser.AddParsedSubObject(__ctrl47)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl48 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control173
         __parser.AddParsedSubObject(__ctrl48)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl49 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control174
         __parser.AddParsedSubObject(__ctrl49)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl50 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control175
         __parser.AddParsedSubObject(__ctrl50)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl51 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control176
         __parser.AddParsedSubObject(__ctrl51)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl52 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control177
         __parser.AddParsedSubObject(__ctrl52)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl53 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control178
         __parser.AddParsedSubObject(__ctrl53)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl54 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control179
         __parser.AddParsedSubObject(__ctrl54)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         __ctrl = __BuildControlTree
         Return __ctrl
@@ -667,11 +667,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "")
 
         Dim __parser As System.Web.UI.IParserAccessor = __BuildControlTree
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl55 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control181
         __parser.AddParsedSubObject(__ctrl55)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & ChrW(13) & ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         __ctrl = __BuildControlTree
         Return __ctrl

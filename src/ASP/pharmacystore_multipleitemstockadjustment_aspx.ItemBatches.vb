@@ -252,7 +252,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "")
-        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                            text-align: right;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & vbCrLf & "                                                            text-align: right;")
         __ctrl.ID = "txtRate"
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control55
 
@@ -289,7 +289,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "")
-        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                            text-align: right;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & vbCrLf & "                                                            text-align: right;")
         __ctrl.ID = "txtMRP"
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control56
 

@@ -50,19 +50,19 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __ctrl10 = Me.__BuildControl__control25
         __parser.AddParsedSubObject(__ctrl10)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                    </td>" + ControlChars.NewLine + "                                    <td class='' style=" + Global.Microsoft.VisualBasic.ChrW(34) + "text-align: Left;width: 2%;" + Global.Microsoft.VisualBasic.ChrW(34) + ">" + ControlChars.NewLine + "                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                    </td>" + ControlChars.NewLine + "                                    <td class='' style=" + ControlChars.Quote + "text-align: Left;width: 2%;" + ControlChars.Quote + ">" + ControlChars.NewLine + "                                        "))
 
         Dim __ctrl11 as System.Web.UI.WebControls.ImageButton
         __ctrl11 = Me.__BuildControl__control26
         __parser.AddParsedSubObject(__ctrl11)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                    </td>" + ControlChars.NewLine + "                                    <td class='' style=" + Global.Microsoft.VisualBasic.ChrW(34) + "text-align: Left; width: 7%;" + Global.Microsoft.VisualBasic.ChrW(34) + ">" + ControlChars.NewLine + "                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                    </td>" + ControlChars.NewLine + "                                    <td class='' style=" + ControlChars.Quote + "text-align: Left; width: 7%;" + ControlChars.Quote + ">" + ControlChars.NewLine + "                                        "))
 
         Dim __ctrl12 as System.Web.UI.WebControls.ImageButton
         __ctrl12 = Me.__BuildControl__control27
         __parser.AddParsedSubObject(__ctrl12)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                        <div id='divBatch' style=" + Global.Microsoft.VisualBasic.ChrW(34) + "display: none;" + Global.Microsoft.VisualBasic.ChrW(34) + ">" + ControlChars.NewLine + "                                            "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                        <div id='divBatch' style=" + ControlChars.Quote + "display: none;" + ControlChars.Quote + ">" + ControlChars.NewLine + "                                            "))
 
         Dim __ctrl13 as System.Web.UI.WebControls.Repeater
         __ctrl13 = Me.__BuildControl__control28
@@ -238,7 +238,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
         __ctrl.TemplateControl = Me
-        __ctrl.SetStaticString(0, ControlChars.NewLine + "                                                    <tr bgcolor=" + Global.Microsoft.VisualBasic.ChrW(34) + "#f0efef" + Global.Microsoft.VisualBasic.ChrW(34) + ">" + ControlChars.NewLine + "                                                        <td style=" + Global.Microsoft.VisualBasic.ChrW(34) + "width: 2%; text-align: left;" + Global.Microsoft.VisualBasic.ChrW(34) + ">" + ControlChars.NewLine + "                                                            ")
+        __ctrl.SetStaticString(0, ControlChars.NewLine + "                                                    <tr bgcolor=" + ControlChars.Quote + "#f0efef" + ControlChars.Quote + ">" + ControlChars.NewLine + "                                                        <td style=" + ControlChars.Quote + "width: 2%; text-align: left;" + ControlChars.Quote + ">" + ControlChars.NewLine + "                                                            ")
         __ctrl.SetStaticString(1, ControlChars.NewLine + "                                                            ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control78
         Return __ctrl

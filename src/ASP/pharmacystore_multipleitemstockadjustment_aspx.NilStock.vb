@@ -114,7 +114,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __parser.AddParsedSubObject(ctrl227)
 
         '''</ctrl227>
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                           " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                           " & vbCrLf & "                                            "))
 
         '''<ctrl229>
         ctrl229 = Me.__BuildControl__control229
@@ -240,7 +240,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
         '''<ctrl247>
-        ctrl.SetStaticString(0, vbCrLf & "                                                " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                ")
+        ctrl.SetStaticString(0, vbCrLf & "                                                " & vbCrLf & "                                                ")
         ctrl.SetStaticString(1, vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control247
         '''</ctrl247>
@@ -755,7 +755,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </tbody>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    </table>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
     '''<summary>
