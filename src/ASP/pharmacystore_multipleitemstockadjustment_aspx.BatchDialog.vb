@@ -18,15 +18,13 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control75() As Repeater
-        Dim result As Repeater
         Dim ctrl As Repeater = New Repeater()
         ctrl.TemplateControl = Me
         ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control76))
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control77))
         ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control110))
         ctrl.ID = "RptrFootAdjBatch"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
@@ -76,7 +74,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlRptrAdjustItem() As Repeater
-        Dim result As Repeater
         Dim ctrl As Repeater = New Repeater()
         RptrAdjustItem = ctrl
         ctrl.TemplateControl = Me
@@ -84,224 +81,185 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control15))
         ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control64))
         ctrl.ID = "RptrAdjustItem"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnBatchClose() As ImageButton
-        Dim result As ImageButton
         Dim ctrl As ImageButton = New ImageButton()
         btnBatchClose = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "border:none !important;")
         ctrl.ID = "btnBatchClose"
         ctrl.ImageUrl = "../Img/whiteclose.png"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnItemName() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnItemName = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnItemName"
         ctrl.Value = ""
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControldivBatchHead() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divBatchHead = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "float: left;box-sizing:border-box;    margin-top: 4px; margin-left: 8px;")
         ctrl.ID = "divBatchHead"
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    Batch Details" & vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControldivDetails() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
         divDetails = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "float: left; margin-left: 6%; color: rgba(181, 0, 255, 0.71);")
         ctrl.ID = "divDetails"
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchId() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchId = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchId"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhidQtyRound() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hidQtyRound = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidQtyRound"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhidRateRound() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hidRateRound = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidRateRound"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhidBatchReq() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hidBatchReq = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidBatchReq"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchItCode() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchItCode = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchItCode"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchItcSlNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchItcSlNo = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchItcSlNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchDocNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchDocNo = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchDocNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchDocDate() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchDocDate = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchDocDate"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchDocType() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchDocType = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchDocType"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchStrip() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchStrip = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchStrip"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchPack() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchPack = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchPack"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchMrpType() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchMrpType = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchMrpType"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchPurType() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchPurType = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchPurType"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnItnOriginalMrp() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnItnOriginalMrp = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnItnOriginalMrp"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlhdnBatchrequired() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdnBatchrequired = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnBatchrequired"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
@@ -312,14 +270,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control113() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As DataBoundLiteralControl = New DataBoundLiteralControl(2, 1)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                         " & vbCrLf & "                                                <tr >" & vbCrLf & "                                                    <td style=""text-align: right;padding-right:2px;"">" & vbCrLf & "                                                        ")
         ctrl.SetStaticString(1, vbCrLf & "                                                        ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control113
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBind__control113(sender As Object, e As EventArgs)
@@ -331,14 +287,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control114() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidSlno"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control114
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control114(sender As Object, e As EventArgs)
@@ -350,14 +304,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control115() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidItCode"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control115
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control115(sender As Object, e As EventArgs)
@@ -369,14 +321,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control116() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidItcSlno"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control116
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control116(sender As Object, e As EventArgs)
@@ -388,14 +338,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control117() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidSuCode"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control117
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control117(sender As Object, e As EventArgs)
@@ -407,14 +355,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control118() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidDocNo"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control118
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control118(sender As Object, e As EventArgs)
@@ -426,14 +372,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control119() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidDocDate"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control119
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control119(sender As Object, e As EventArgs)
@@ -445,14 +389,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control120() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidDocType"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control120
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control120(sender As Object, e As EventArgs)
@@ -464,14 +406,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control121() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidStrip"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control121
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control121(sender As Object, e As EventArgs)
@@ -483,14 +423,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control122() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidPack"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control122
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control122(sender As Object, e As EventArgs)
@@ -502,14 +440,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control123() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidTxCode"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control123
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control123(sender As Object, e As EventArgs)
@@ -521,14 +457,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control124() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidMrpType"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control124
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 End Class
 End Namespace

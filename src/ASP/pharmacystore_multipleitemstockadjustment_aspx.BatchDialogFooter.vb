@@ -9,7 +9,6 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control182() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "")
             Dim input As HtmlInputText
@@ -18,13 +17,11 @@ Namespace ASP
             input = __BuildControl__control183()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control185() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             CType(input, IAttributeAccessor).SetAttribute("onclick", "javascript: NewCal('rptBatchdetails_txtFootExpDate', 'ddmmyyyy')")
@@ -32,13 +29,11 @@ Namespace ASP
             CType(input, IAttributeAccessor).SetAttribute("style", "width: 5.5em;")
             CType(input, IAttributeAccessor).SetAttribute("class", "Mandatory")
             input.ID = "txtFootExpDate"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control184() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "")
             Dim input As HtmlInputText
@@ -47,25 +42,21 @@ Namespace ASP
             input = __BuildControl__control185()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control187() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             CType(input, IAttributeAccessor).SetAttribute("style", "text-align: left; width: 84%;")
             CType(input, IAttributeAccessor).SetAttribute("class", "Mandatory")
             input.ID = "txtFootTax"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control186() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "")
             Dim input As HtmlInputText
@@ -74,26 +65,22 @@ Namespace ASP
             input = __BuildControl__control187()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control189() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             CType(input, IAttributeAccessor).SetAttribute("readonly", "")
             CType(input, IAttributeAccessor).SetAttribute("onkeypress", "return validateFloatKeyPress(this,event,$('#hdnQtyDecimal').val())")
             CType(input, IAttributeAccessor).SetAttribute("style", "text-align: right; width: 84%;")
             input.ID = "txtFootQty"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control188() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim input As HtmlInputText
@@ -102,43 +89,35 @@ Namespace ASP
             input = __BuildControl__control189()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control192() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Value = "N"
             item.Text = "No"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control193() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Value = "P"
             item.Text = "Pack"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control194() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Value = "B"
             item.Text = "Box"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control191() As HtmlSelect
-            Dim result As HtmlSelect
             Dim selectBox As HtmlSelect = New HtmlSelect()
             selectBox.ID = "cmbPURUnit"
             CType(selectBox, IAttributeAccessor).SetAttribute("style", "width:5em;")
@@ -155,13 +134,11 @@ Namespace ASP
             selectBox.DataSource = New ListItem() {firstItem, secondItem, thirdItem}
             selectBox.DataTextField = "Text"
             selectBox.DataValueField = "Value"
-            result = selectBox
-            Return result
+            Return selectBox
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control190() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim selectBox As HtmlSelect
@@ -170,13 +147,11 @@ Namespace ASP
             selectBox = __BuildControl__control191()
             parser.AddParsedSubObject(selectBox)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control196() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             input.Value = ".000"
@@ -184,13 +159,11 @@ Namespace ASP
             CType(input, IAttributeAccessor).SetAttribute("class", "Mandatory")
             CType(input, IAttributeAccessor).SetAttribute("style", "width:8em; text-align: right;  margin-left: 5px; float: right;")
             input.ID = "txtFootRate"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control195() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim input As HtmlInputText
@@ -199,43 +172,35 @@ Namespace ASP
             input = __BuildControl__control196()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control199() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Value = "N"
             item.Text = "No"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control200() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Value = "P"
             item.Text = "Pack"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control201() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Value = "B"
             item.Text = "Box"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control198() As HtmlSelect
-            Dim result As HtmlSelect
             Dim selectBox As HtmlSelect = New HtmlSelect()
             selectBox.ID = "cmbMRPUnit"
             CType(selectBox, IAttributeAccessor).SetAttribute("style", "width:5em;")
@@ -252,13 +217,11 @@ Namespace ASP
             selectBox.DataSource = New ListItem() {firstItem, secondItem, thirdItem}
             selectBox.DataTextField = "Text"
             selectBox.DataValueField = "Value"
-            result = selectBox
-            Return result
+            Return selectBox
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control197() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim selectBox As HtmlSelect
@@ -267,13 +230,11 @@ Namespace ASP
             selectBox = __BuildControl__control198()
             parser.AddParsedSubObject(selectBox)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control203() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             input.Value = ".000"
@@ -281,13 +242,11 @@ Namespace ASP
             CType(input, IAttributeAccessor).SetAttribute("class", "Mandatory")
             CType(input, IAttributeAccessor).SetAttribute("style", "width:8em;text-align: right; margin-left: 5px; float: right;")
             input.ID = "txtFoorOriginalMrp"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control202() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim input As HtmlInputText
@@ -296,13 +255,11 @@ Namespace ASP
             input = __BuildControl__control203()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control205() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             input.Value = ".000"
@@ -310,13 +267,11 @@ Namespace ASP
             CType(input, IAttributeAccessor).SetAttribute("class", "Mandatory")
             CType(input, IAttributeAccessor).SetAttribute("style", "width:8em;text-align: right; margin-left: 5px; float: right;")
             input.ID = "txtFootMRP"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control204() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim input As HtmlInputText
@@ -325,28 +280,23 @@ Namespace ASP
             input = __BuildControl__control205()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control209() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Text = "Excess"
             item.Value = "E"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control210() As ListItem
-            Dim result As ListItem
             Dim item As ListItem = New ListItem()
             item.Text = "Short"
             item.Value = "S"
-            result = item
-            Return result
+            Return item
         End Function
 
         <DebuggerNonUserCode>
@@ -359,20 +309,17 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control207() As DropDownList
-            Dim result As DropDownList
             Dim dropDown As DropDownList = New DropDownList()
             dropDown.ApplyStyleSheetSkin(Me)
             CType(dropDown, IAttributeAccessor).SetAttribute("Style", "")
             dropDown.ID = "ddlFootAdjustType"
             dropDown.Enabled = False
             __BuildControl__control208(dropDown.Items)
-            result = dropDown
-            Return result
+            Return dropDown
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control206() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: left;")
             Dim dropDown As DropDownList
@@ -381,26 +328,22 @@ Namespace ASP
             dropDown = __BuildControl__control207()
             parser.AddParsedSubObject(dropDown)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control212() As HtmlInputText
-            Dim result As HtmlInputText
             Dim input As HtmlInputText = New HtmlInputText()
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             CType(input, IAttributeAccessor).SetAttribute("class", "Mandatory")
             CType(input, IAttributeAccessor).SetAttribute("onkeypress", "return NumOnly(event);")
             CType(input, IAttributeAccessor).SetAttribute("style", "text-align: right; width: 84%;")
             input.ID = "txtFootPQty"
-            result = input
-            Return result
+            Return input
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control211() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: right;")
             Dim input As HtmlInputText
@@ -409,26 +352,22 @@ Namespace ASP
             input = __BuildControl__control212()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control214() As HtmlTextArea
-            Dim result As HtmlTextArea
             Dim textArea As HtmlTextArea = New HtmlTextArea()
             textArea.ID = "txtFootRemarks"
             CType(textArea, IAttributeAccessor).SetAttribute("style", "width: 84%; text-align: left; height: 30px; resize: none;")
             textArea.Rows = 2
             CType(textArea, IAttributeAccessor).SetAttribute("maxlength", "30")
             CType(textArea, IAttributeAccessor).SetAttribute("autocomplete", "off")
-            result = textArea
-            Return result
+            Return textArea
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control213() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("style", "")
             Dim textArea As HtmlTextArea
@@ -437,23 +376,19 @@ Namespace ASP
             textArea = __BuildControl__control214()
             parser.AddParsedSubObject(textArea)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control216() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim hidden As HtmlInputHidden = New HtmlInputHidden()
             CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
             hidden.ID = "hidFitemSlno"
-            result = hidden
-            Return result
+            Return hidden
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control217() As ImageButton
-            Dim result As ImageButton
             Dim button As ImageButton = New ImageButton()
             button.ApplyStyleSheetSkin(Me)
             button.ID = "imgAdd"
@@ -462,13 +397,11 @@ Namespace ASP
             button.ImageUrl = "../Img/OK.png"
             CType(button, IAttributeAccessor).SetAttribute("Style", "padding: 1px")
             button.ToolTip = "Add Item"
-            result = button
-            Return result
+            Return button
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control215() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("class", "")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: center;")
@@ -482,13 +415,11 @@ Namespace ASP
             button = __BuildControl__control217()
             parser.AddParsedSubObject(button)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control219() As ImageButton
-            Dim result As ImageButton
             Dim button As ImageButton = New ImageButton()
             button.ApplyStyleSheetSkin(Me)
             button.ID = "ImageButton4"
@@ -497,13 +428,11 @@ Namespace ASP
             button.ImageUrl = "../Img/Clear.png"
             CType(button, IAttributeAccessor).SetAttribute("Style", "padding: 1px")
             button.ToolTip = "Clear"
-            result = button
-            Return result
+            Return button
         End Function
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control218() As HtmlTableCell
-            Dim result As HtmlTableCell
             Dim cell As HtmlTableCell = New HtmlTableCell("td")
             CType(cell, IAttributeAccessor).SetAttribute("class", "")
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: center;")
@@ -513,8 +442,7 @@ Namespace ASP
             button = __BuildControl__control219()
             parser.AddParsedSubObject(button)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            result = cell
-            Return result
+            Return cell
         End Function
 
         <DebuggerNonUserCode>
@@ -556,15 +484,13 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Function __BuildControl__control158() As HtmlTableRow
-            Dim result As HtmlTableRow
             Dim row As HtmlTableRow = New HtmlTableRow()
             row.TemplateControl = Me
             row.ID = "lstrowFooterRow"
             row.BgColor = "#f0efef"
             __BuildControl__control159(row.Cells)
             AddHandler row.DataBinding, AddressOf __DataBinding__control158
-            result = row
-            Return result
+            Return row
         End Function
 
         Public Sub __DataBinding__control158(ByVal sender As Object, ByVal e As EventArgs)
@@ -586,15 +512,13 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Function __BuildControlrptBatchdetails() As Repeater
-            Dim result As Repeater
             Dim repeater As Repeater = New Repeater()
             rptBatchdetails = repeater
             repeater.HeaderTemplate = New CompiledTemplateBuilder(AddressOf __BuildControl__control111)
             repeater.ItemTemplate = New CompiledTemplateBuilder(AddressOf __BuildControl__control112)
             repeater.FooterTemplate = New CompiledTemplateBuilder(AddressOf __BuildControl__control157)
             repeater.ID = "rptBatchdetails"
-            result = repeater
-            Return result
+            Return repeater
         End Function
     End Class
 End Namespace

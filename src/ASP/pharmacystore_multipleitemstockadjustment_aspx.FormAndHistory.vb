@@ -19,14 +19,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control265() As System.Web.UI.DataBoundLiteralControl
-        Dim result As System.Web.UI.DataBoundLiteralControl
         Dim newControl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(2, 1)
         newControl.TemplateControl = Me
         newControl.SetStaticString(0, vbCrLf & vbCrLf & "                                            <tr>" & vbCrLf & "                                                <td style=""text-align: left; width: 1%;"">" & vbCrLf & "                                                    ")
         newControl.SetStaticString(1, vbCrLf & "                                                    ")
         AddHandler newControl.DataBinding, AddressOf Me.__DataBind__control265
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBind__control265(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -37,14 +35,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control266() As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
         newControl.TemplateControl = Me
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         newControl.ID = "hdnItemCode"
         AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control266
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBinding__control266(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -55,14 +51,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control267() As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
         newControl.TemplateControl = Me
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         newControl.ID = "hdnItemDocNo"
         AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control267
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBinding__control267(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -73,14 +67,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control268() As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
         newControl.TemplateControl = Me
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         newControl.ID = "hdnItemDocType"
         AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control268
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBinding__control268(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -91,7 +83,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control269() As System.Web.UI.DataBoundLiteralControl
-        Dim result As System.Web.UI.DataBoundLiteralControl
         Dim newControl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(6, 5)
         newControl.TemplateControl = Me
         newControl.SetStaticString(0, vbCrLf & "                                                    " & vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 7%;"">" & vbCrLf & "                                                    ")
@@ -101,8 +92,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newControl.SetStaticString(4, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    ")
         newControl.SetStaticString(5, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""text-align: right;"">" & vbCrLf & "                                                    ")
         AddHandler newControl.DataBinding, AddressOf Me.__DataBind__control269
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBind__control269(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -117,14 +107,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control270() As System.Web.UI.WebControls.Label
-        Dim result As System.Web.UI.WebControls.Label
         Dim newControl As System.Web.UI.WebControls.Label = New System.Web.UI.WebControls.Label()
         newControl.TemplateControl = Me
         newControl.ApplyStyleSheetSkin(Me)
         newControl.ID = "lblQty"
         AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control270
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBinding__control270(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -135,14 +123,12 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control271() As System.Web.UI.WebControls.Label
-        Dim result As System.Web.UI.WebControls.Label
         Dim newControl As System.Web.UI.WebControls.Label = New System.Web.UI.WebControls.Label()
         newControl.TemplateControl = Me
         newControl.ApplyStyleSheetSkin(Me)
         newControl.ID = "lblPRate"
         AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control271
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBinding__control271(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -153,7 +139,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control272() As System.Web.UI.DataBoundLiteralControl
-        Dim result As System.Web.UI.DataBoundLiteralControl
         Dim newControl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(6, 5)
         newControl.TemplateControl = Me
         newControl.SetStaticString(0, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""padding-left: 3%;"">" & vbCrLf & "                                                    ")
@@ -163,8 +148,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newControl.SetStaticString(4, "'>" & vbCrLf & "                                                        VR" & vbCrLf & "                                                    </div>" & vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    <div id=""DivCancelled"" title=""Cancel"" style='")
         newControl.SetStaticString(5, "'>" & vbCrLf & "                                                        ")
         AddHandler newControl.DataBinding, AddressOf Me.__DataBind__control272
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBind__control272(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -179,7 +163,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control273() As System.Web.UI.WebControls.ImageButton
-        Dim result As System.Web.UI.WebControls.ImageButton
         Dim newControl As System.Web.UI.WebControls.ImageButton = New System.Web.UI.WebControls.ImageButton()
         newControl.TemplateControl = Me
         newControl.ApplyStyleSheetSkin(Me)
@@ -190,8 +173,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newControl.CommandName = "Delete"
         newControl.ToolTip = "Cancel"
         AddHandler newControl.DataBinding, AddressOf Me.__DataBinding__control273
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     Public Sub __DataBinding__control273(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -202,7 +184,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlSpan1() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("span")
         Span1 = newControl
         newControl.ID = "Span1"
@@ -210,13 +191,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; margin-left: 10px; padding-right: 25px;")
         Dim parser As System.Web.UI.IParserAccessor = newControl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl("From"))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtFrmDate() As System.Web.UI.HtmlControls.HtmlInputText
-        Dim result As System.Web.UI.HtmlControls.HtmlInputText
         Dim newControl As System.Web.UI.HtmlControls.HtmlInputText = New System.Web.UI.HtmlControls.HtmlInputText()
         txtFrmDate = newControl
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -224,13 +203,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("onclick", "javascript: NewCal1('txtFrmDate', 'ddmmyyyy')")
         newControl.ID = "txtFrmDate"
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "")
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlSpan2() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("span")
         Span2 = newControl
         newControl.ID = "Span2"
@@ -238,13 +215,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; margin-left: 10px; padding-right: 25px;")
         Dim parser As System.Web.UI.IParserAccessor = newControl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl("To"))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtToDate() As System.Web.UI.HtmlControls.HtmlInputText
-        Dim result As System.Web.UI.HtmlControls.HtmlInputText
         Dim newControl As System.Web.UI.HtmlControls.HtmlInputText = New System.Web.UI.HtmlControls.HtmlInputText()
         txtToDate = newControl
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -252,13 +227,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("onclick", "javascript: NewCal1('txtToDate', 'ddmmyyyy')")
         newControl.ID = "txtToDate"
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "")
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnSearchHistory() As System.Web.UI.HtmlControls.HtmlInputButton
-        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
         Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
         btnSearchHistory = newButton
         newButton.ID = "btnSearchHistory"
@@ -267,26 +240,22 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
         newButton.Value = "Show"
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 1px; margin-left: 5px; height: 30px; width: 100px;")
-        result = newButton
-        Return result
+        Return newButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnCloseRemarks() As System.Web.UI.WebControls.ImageButton
-        Dim result As System.Web.UI.WebControls.ImageButton
         Dim newButton As System.Web.UI.WebControls.ImageButton = New System.Web.UI.WebControls.ImageButton()
         btnCloseRemarks = newButton
         newButton.ApplyStyleSheetSkin(Me)
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "border:none !important;margin-top:2px;margin-left:2px")
         newButton.ID = "btnCloseRemarks"
         newButton.ImageUrl = "../Img/whiteclose.png"
-        result = newButton
-        Return result
+        Return newButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivNilStockBatches() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         divNilStockBatches = newControl
         newControl.TemplateControl = Me
@@ -299,13 +268,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         nilStockRepeater = __BuildControlRptNilStock()
         parser.AddParsedSubObject(nilStockRepeater)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnDrawTable() As System.Web.UI.HtmlControls.HtmlInputButton
-        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
         Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
         btnDrawTable = newButton
         newButton.TemplateControl = Me
@@ -313,13 +280,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newButton.ID = "btnDrawTable"
         newButton.Value = "Btndummy"
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none;")
-        result = newButton
-        Return result
+        Return newButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivNilStock() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         divNilStock = newControl
         newControl.TemplateControl = Me
@@ -328,26 +293,22 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newControl.ID = "divNilStock"
         Dim parser As System.Web.UI.IParserAccessor = newControl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                        "))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnReopenAdjDialog() As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim newControl As System.Web.UI.HtmlControls.HtmlInputHidden = New System.Web.UI.HtmlControls.HtmlInputHidden()
         hdnReopenAdjDialog = newControl
         newControl.TemplateControl = Me
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         newControl.ID = "hdnReopenAdjDialog"
         newControl.Value = "N"
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivBackground() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         divBackground = newControl
         newControl.TemplateControl = Me
@@ -357,8 +318,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "BGDiv")
         Dim parser As System.Web.UI.IParserAccessor = newControl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    "))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -408,7 +368,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlrptStockAdjustmentHistory() As System.Web.UI.WebControls.Repeater
-        Dim result As System.Web.UI.WebControls.Repeater
         Dim newControl As System.Web.UI.WebControls.Repeater = New System.Web.UI.WebControls.Repeater()
         ' The field is assigned before the templates, so page code can refer to
         ' rptStockAdjustmentHistory as soon as this builder has run.
@@ -421,13 +380,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ' writes only the row content and its closing tr.
         newControl.FooterTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control274))
         newControl.ID = "rptStockAdjustmentHistory"
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivcontent() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         divcontent = newControl
         newControl.ID = "divcontent"
@@ -440,13 +397,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ' The markup after the repeater comes from the page resource at this offset and length,
         ' and closes what the literal above opens.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12996, 1441, True))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivNoContent() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         divNoContent = newControl
         newControl.ID = "divNoContent"
@@ -456,13 +411,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(newControl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 54%; height: 32px; margin-top: 11%; text-align: center; font-size: 1.5em; text-transform: uppercase; border: 2px solid rgb(250, 250, 250); padding: 10px; background-color: rgb(105, 101, 101); color: rgb(246, 247, 240); margin-left: 20%; border-radius: 32px;")
         Dim parser As System.Web.UI.IParserAccessor = newControl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    No data found" & vbCrLf & "                "))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltrRepeater() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         trRepeater = newControl
         newControl.ID = "trRepeater"
@@ -497,13 +450,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         noContentDiv = __BuildControldivNoContent()
         parser.AddParsedSubObject(noContentDiv)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "            "))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivDisplayUnitEntry() As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim newControl As System.Web.UI.HtmlControls.HtmlGenericControl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         divDisplayUnitEntry = newControl
         ' TemplateControl is set so that anything inside this div that resolves paths or resources
@@ -526,8 +477,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         repeaterDiv = __BuildControltrRepeater()
         parser.AddParsedSubObject(repeaterDiv)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & " "))
-        result = newControl
-        Return result
+        Return newControl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -612,26 +562,22 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control276() As System.Web.UI.AsyncPostBackTrigger
-        Dim result As System.Web.UI.AsyncPostBackTrigger
         Dim trigger As System.Web.UI.AsyncPostBackTrigger = New System.Web.UI.AsyncPostBackTrigger()
         ' Must equal the ID set on the View button. Without this trigger, its ServerClick would
         ' cause a full postback instead of refreshing only UpdatePanel1.
         trigger.ControlID = "btnViewHistory"
         trigger.EventName = "ServerClick"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control277() As System.Web.UI.AsyncPostBackTrigger
-        Dim result As System.Web.UI.AsyncPostBackTrigger
         Dim trigger As System.Web.UI.AsyncPostBackTrigger = New System.Web.UI.AsyncPostBackTrigger()
         ' Must equal the ID set on the Save button. Renaming either one breaks the partial update.
         ' The Close button has no trigger, so any postback from it is a full one.
         trigger.ControlID = "btSave"
         trigger.EventName = "ServerClick"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -644,7 +590,6 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlUpdatePanel1() As System.Web.UI.UpdatePanel
-        Dim result As System.Web.UI.UpdatePanel
         Dim newPanel As System.Web.UI.UpdatePanel = New System.Web.UI.UpdatePanel()
         UpdatePanel1 = newPanel
         ' The content template is instantiated when the panel builds its children, not here. Until
@@ -655,13 +600,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ' buttons are created later in form1, outside the panel, so the triggers find them only by
         ' ID at run time.
         __BuildControl__control275(newPanel.Triggers)
-        result = newPanel
-        Return result
+        Return newPanel
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnViewHistory() As System.Web.UI.HtmlControls.HtmlInputButton
-        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
         Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
         btnViewHistory = newButton
         ' type="button" stops the browser from submitting the form on click. A postback happens
@@ -674,13 +617,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ' Only the View button gets an accesskey here. The Alt hints in the Save and Close labels
         ' are label text; this builder sets no accesskey for them.
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("accesskey", "V")
-        result = newButton
-        Return result
+        Return newButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtSave() As System.Web.UI.HtmlControls.HtmlInputButton
-        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
         Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
         btSave = newButton
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("type", "button")
@@ -688,13 +629,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newButton.ID = "btSave"
         newButton.Value = " Save[Alt+S]"
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 5px; height: 30px; width: 100px;")
-        result = newButton
-        Return result
+        Return newButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlCloseButton() As System.Web.UI.HtmlControls.HtmlInputButton
-        Dim result As System.Web.UI.HtmlControls.HtmlInputButton
         Dim newButton As System.Web.UI.HtmlControls.HtmlInputButton = New System.Web.UI.HtmlControls.HtmlInputButton()
         CloseButton = newButton
         ' Close is the only one of the three buttons whose Name is set explicitly.
@@ -704,13 +643,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         newButton.ID = "CloseButton"
         newButton.Value = "Close[Alt+O]"
         CType(newButton, System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 5px; height: 30px; width: 100px;")
-        result = newButton
-        Return result
+        Return newButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlform1() As System.Web.UI.HtmlControls.HtmlForm
-        Dim result As System.Web.UI.HtmlControls.HtmlForm
         Dim newForm As System.Web.UI.HtmlControls.HtmlForm = New System.Web.UI.HtmlControls.HtmlForm()
         form1 = newForm
         newForm.ID = "form1"
@@ -768,8 +705,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         closeButtonControl = __BuildControlCloseButton()
         parser.AddParsedSubObject(closeButtonControl)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                    </table>" & vbCrLf & "            </div>" & vbCrLf & "         " & vbCrLf & "    "))
-        result = newForm
-        Return result
+        Return newForm
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
