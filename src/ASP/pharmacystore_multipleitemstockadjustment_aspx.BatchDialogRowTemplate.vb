@@ -12,34 +12,32 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control153() As System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputText
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputText
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputText()
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputText()
         ' Ties the control to this page so relative URLs on it resolve from the page's folder.
-        __BuildControlTree.TemplateControl = Me
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
+        __ctrl.TemplateControl = Me
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         ' The Mandatory class is shared with the footer supplier and batch boxes. Renaming it
         ' changes all three together.
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 85%; text-align: right;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 85%; text-align: right;")
         ' Returning false from the keypress script cancels the keystroke, which is how characters
         ' refused by NumOnly are kept out as the user types.
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumOnly(event);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return NumOnly(event);")
         ' Every row gets a box with this same ID. The RepeaterItem is a naming container, so the
         ' rendered IDs differ per row, and server code must find it with FindControl on the row
         ' rather than on the page.
-        __BuildControlTree.ID = "txtPQty"
+        __ctrl.ID = "txtPQty"
         ' Both calls pass the element itself, so the script does not depend on the rendered client
         ' ID.
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("onblur", "CalcQoh(this);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onblur", "CalcQoh(this);")
         ' keydown fires before the pressed key changes the text, so CalcQoh sees the value as it
         ' was before that key. The onblur call above runs it again on the final text once focus
         ' leaves.
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("onkeydown", "CalcQoh(this);")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeydown", "CalcQoh(this);")
         ' The box is filled only when DataBind reaches it. On a postback without rebinding, it
         ' keeps what the user typed. Rebinding the Repeater replaces typed quantities with PQTY
         ' from the data source, so edits have to be read before any rebind.
-        AddHandler __BuildControlTree.DataBinding, AddressOf __DataBinding__control153
-        __ctrl = __BuildControlTree
+        AddHandler __ctrl.DataBinding, AddressOf __DataBinding__control153
         Return __ctrl
     End Function
 
@@ -67,20 +65,18 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control154() As System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputText
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputText
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputText()
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputText()
         ' Same page tie as the quantity box.
-        __BuildControlTree.TemplateControl = Me
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;")
-        __BuildControlTree.ID = "txtRemarks"
+        __ctrl.TemplateControl = Me
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;")
+        __ctrl.ID = "txtRemarks"
         ' The limit of 30 is rendered as the maxlength attribute, which only the browser applies.
         ' The posted value is not cut to length here, so any server-side length rule has to be
         ' applied where the value is read.
-        __BuildControlTree.MaxLength = 30
-        AddHandler __BuildControlTree.DataBinding, AddressOf __DataBinding__control154
-        __ctrl = __BuildControlTree
+        __ctrl.MaxLength = 30
+        AddHandler __ctrl.DataBinding, AddressOf __DataBinding__control154
         Return __ctrl
     End Function
 
@@ -102,23 +98,21 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control155() As System.Web.UI.WebControls.ImageButton
         Dim __ctrl As System.Web.UI.WebControls.ImageButton
-        Dim __BuildControlTree As System.Web.UI.WebControls.ImageButton
-        __BuildControlTree = New System.Web.UI.WebControls.ImageButton()
-        __BuildControlTree.TemplateControl = Me
+        __ctrl = New System.Web.UI.WebControls.ImageButton()
+        __ctrl.TemplateControl = Me
         ' The page theme's stylesheet skin is applied first, so the CssClass, ImageUrl and tooltip
         ' set below override any skin values for this button. Moving this call after those
         ' assignments would let the skin win instead.
-        __BuildControlTree.ApplyStyleSheetSkin(Me)
-        __BuildControlTree.ID = "imgEdit"
-        __BuildControlTree.CommandName = "EditItem"
-        __BuildControlTree.CssClass = "NewButton"
+        __ctrl.ApplyStyleSheetSkin(Me)
+        __ctrl.ID = "imgEdit"
+        __ctrl.CommandName = "EditItem"
+        __ctrl.CssClass = "NewButton"
         ' The path is relative to the folder holding this page, so it expects an Img folder beside
         ' that folder. Moving the page to a different depth breaks the image.
-        __BuildControlTree.ImageUrl = "../Img/Edit.png"
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "padding: 1px")
-        __BuildControlTree.ToolTip = "Edit Item"
-        AddHandler __BuildControlTree.DataBinding, AddressOf __DataBinding__control155
-        __ctrl = __BuildControlTree
+        __ctrl.ImageUrl = "../Img/Edit.png"
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "padding: 1px")
+        __ctrl.ToolTip = "Edit Item"
+        AddHandler __ctrl.DataBinding, AddressOf __DataBinding__control155
         Return __ctrl
     End Function
 
@@ -140,21 +134,19 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control156() As System.Web.UI.WebControls.ImageButton
         Dim __ctrl As System.Web.UI.WebControls.ImageButton
-        Dim __BuildControlTree As System.Web.UI.WebControls.ImageButton
-        __BuildControlTree = New System.Web.UI.WebControls.ImageButton()
-        __BuildControlTree.TemplateControl = Me
+        __ctrl = New System.Web.UI.WebControls.ImageButton()
+        __ctrl.TemplateControl = Me
         ' As with the edit button, the skin goes on first so the values set below take precedence.
-        __BuildControlTree.ApplyStyleSheetSkin(Me)
-        __BuildControlTree.ID = "imgDelete"
-        __BuildControlTree.CommandName = "DeleteRow"
-        __BuildControlTree.CssClass = "NewButton"
+        __ctrl.ApplyStyleSheetSkin(Me)
+        __ctrl.ID = "imgDelete"
+        __ctrl.CommandName = "DeleteRow"
+        __ctrl.CssClass = "NewButton"
         ' Same relative-path rule as the edit image.
-        __BuildControlTree.ImageUrl = "../Img/Clear.png"
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "padding: 1px; cursor: pointer;")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("title", "Delete Row")
-        __BuildControlTree.ToolTip = "Delete Row"
-        AddHandler __BuildControlTree.DataBinding, AddressOf __DataBinding__control156
-        __ctrl = __BuildControlTree
+        __ctrl.ImageUrl = "../Img/Clear.png"
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "padding: 1px; cursor: pointer;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("title", "Delete Row")
+        __ctrl.ToolTip = "Delete Row"
+        AddHandler __ctrl.DataBinding, AddressOf __DataBinding__control156
         Return __ctrl
     End Function
 
@@ -341,209 +333,171 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control161() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnSlno"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnSlno"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control162() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnItCode"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnItCode"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control163() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnItcFlag"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnItcFlag"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control164() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnItcSlno"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnItcSlno"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control165() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnSuCode"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnSuCode"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control166() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnDocNo"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnDocNo"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control167() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnDocDate"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnDocDate"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control168() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnDocType"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnDocType"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control169() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnStrip"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnStrip"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control170() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnPack"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnPack"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control171() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnTxCode"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnTxCode"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control172() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnMrpType"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnMrpType"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control173() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnPurType"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnPurType"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control174() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnOrgMRP"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnOrgMRP"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control175() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnItcNew"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnItcNew"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control176() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnItcType"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnItcType"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control177() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnSaved"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnSaved"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control178() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnRemoved"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnRemoved"
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control179() As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputHidden
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputHidden()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        __BuildControlTree.ID = "hdnTxSaleTaxPer"
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
+        __ctrl.ID = "hdnTxSaleTaxPer"
         Return __ctrl
     End Function
 
@@ -555,11 +509,10 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control160() As System.Web.UI.HtmlControls.HtmlTableCell
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlTableCell
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlTableCell("td")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "")
+        __ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "")
 
-        Dim __parser As System.Web.UI.IParserAccessor = __BuildControlTree
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl36 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control161
@@ -638,20 +591,17 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __parser.AddParsedSubObject(__ctrl54)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
-        __ctrl = __BuildControlTree
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control181() As System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputText
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputText
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputText()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 92%;")
-        __BuildControlTree.ID = "txtFootSupplier"
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
-        __ctrl = __BuildControlTree
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputText()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 92%;")
+        __ctrl.ID = "txtFootSupplier"
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
         Return __ctrl
     End Function
 
@@ -662,34 +612,30 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control180() As System.Web.UI.HtmlControls.HtmlTableCell
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlTableCell
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlTableCell("td")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "")
+        __ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "")
 
-        Dim __parser As System.Web.UI.IParserAccessor = __BuildControlTree
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Dim __ctrl55 As System.Web.UI.HtmlControls.HtmlInputText = Me.__BuildControl__control181
         __parser.AddParsedSubObject(__ctrl55)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
-        __ctrl = __BuildControlTree
         Return __ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control183() As System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As System.Web.UI.HtmlControls.HtmlInputText
-        Dim __BuildControlTree As System.Web.UI.HtmlControls.HtmlInputText
-        __BuildControlTree = New System.Web.UI.HtmlControls.HtmlInputText()
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 84%;")
-        __BuildControlTree.ID = "txtFootBatch"
-        CType(__BuildControlTree, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
+        __ctrl = New System.Web.UI.HtmlControls.HtmlInputText()
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 84%;")
+        __ctrl.ID = "txtFootBatch"
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
         ' Batch is held to 15 characters by the maxlength attribute in the browser. The supplier
         ' box above sets no such limit.
-        __BuildControlTree.MaxLength = 15
-        __ctrl = __BuildControlTree
+        __ctrl.MaxLength = 15
         Return __ctrl
     End Function
 
