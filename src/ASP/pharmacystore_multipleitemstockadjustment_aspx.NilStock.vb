@@ -28,11 +28,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
 
-        '''<ctrl243>
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnSupName"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control243
-        '''</ctrl243>
         Return ctrl
     End Function
 
@@ -56,11 +54,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlInputHidden
 
-        '''<ctrl244>
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnOriginalMrp"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control244
-        '''</ctrl244>
         Return ctrl
     End Function
 
@@ -109,123 +105,89 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl244 As System.Web.UI.HtmlControls.HtmlInputHidden
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl227>
         ctrl227 = Me.__BuildControl__control227
         __parser.AddParsedSubObject(ctrl227)
 
-        '''</ctrl227>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                           " & vbCrLf & "                                            "))
 
-        '''<ctrl229>
         ctrl229 = Me.__BuildControl__control229
         __parser.AddParsedSubObject(ctrl229)
 
-        '''</ctrl229>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl230>
         ctrl230 = Me.__BuildControl__control230
         __parser.AddParsedSubObject(ctrl230)
 
-        '''</ctrl230>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl231>
         ctrl231 = Me.__BuildControl__control231
         __parser.AddParsedSubObject(ctrl231)
 
-        '''</ctrl231>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl232>
         ctrl232 = Me.__BuildControl__control232
         __parser.AddParsedSubObject(ctrl232)
 
-        '''</ctrl232>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl233>
         ctrl233 = Me.__BuildControl__control233
         __parser.AddParsedSubObject(ctrl233)
 
-        '''</ctrl233>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl234>
         ctrl234 = Me.__BuildControl__control234
         __parser.AddParsedSubObject(ctrl234)
 
-        '''</ctrl234>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl235>
         ctrl235 = Me.__BuildControl__control235
         __parser.AddParsedSubObject(ctrl235)
 
-        '''</ctrl235>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl236>
         ctrl236 = Me.__BuildControl__control236
         __parser.AddParsedSubObject(ctrl236)
 
-        '''</ctrl236>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl237>
         ctrl237 = Me.__BuildControl__control237
         __parser.AddParsedSubObject(ctrl237)
 
-        '''</ctrl237>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl238>
         ctrl238 = Me.__BuildControl__control238
         __parser.AddParsedSubObject(ctrl238)
 
-        '''</ctrl238>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl239>
         ctrl239 = Me.__BuildControl__control239
         __parser.AddParsedSubObject(ctrl239)
 
-        '''</ctrl239>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl240>
         ctrl240 = Me.__BuildControl__control240
         __parser.AddParsedSubObject(ctrl240)
 
-        '''</ctrl240>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl241>
         ctrl241 = Me.__BuildControl__control241
         __parser.AddParsedSubObject(ctrl241)
 
-        '''</ctrl241>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl242>
         ctrl242 = Me.__BuildControl__control242
         __parser.AddParsedSubObject(ctrl242)
 
-        '''</ctrl242>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl243>
         ctrl243 = Me.__BuildControl__control243
         __parser.AddParsedSubObject(ctrl243)
 
-        '''</ctrl243>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl244>
         ctrl244 = Me.__BuildControl__control244
         __parser.AddParsedSubObject(ctrl244)
 
-        '''</ctrl244>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                        "))
         Return ctrl
     End Function
@@ -239,11 +201,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        '''<ctrl247>
         ctrl.SetStaticString(0, vbCrLf & "                                                " & vbCrLf & "                                                ")
         ctrl.SetStaticString(1, vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control247
-        '''</ctrl247>
         Return ctrl
     End Function
 
@@ -268,10 +228,8 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("label")
 
-        '''<ctrl246>
         ctrl.ID = "lblExpDate"
 
-        '''</ctrl246>
 
         Dim __ctrl As System.Web.UI.Control
 
@@ -290,11 +248,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlInputText
 
-        '''<ctrl248>
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         ctrl.ID = "txtExpDate"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none; width: 5.5em;")
-        '''</ctrl248>
         Return ctrl
     End Function
 
@@ -316,18 +272,14 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl248 As System.Web.UI.HtmlControls.HtmlInputText
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl246>
         ctrl246 = Me.__BuildControl__control246
         __parser.AddParsedSubObject(ctrl246)
 
-        '''</ctrl246>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl248>
         ctrl248 = Me.__BuildControl__control248
         __parser.AddParsedSubObject(ctrl248)
 
-        '''</ctrl248>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                        "))
         Return ctrl
     End Function
@@ -341,11 +293,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        '''<ctrl251>
         ctrl.SetStaticString(0, vbCrLf & "                                                ")
         ctrl.SetStaticString(1, vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control251
-        '''</ctrl251>
         Return ctrl
     End Function
 
@@ -370,10 +320,8 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("label")
 
-        '''<ctrl250>
         ctrl.ID = "lblPurRate"
 
-        '''</ctrl250>
 
         Dim __ctrl As System.Web.UI.Control
 
@@ -392,13 +340,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlInputText
 
-        '''<ctrl252>
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         ctrl.ID = "txtPurRate"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none; width: 95%;")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "QtyRateClass")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control252
-        '''</ctrl252>
         Return ctrl
     End Function
 
@@ -432,18 +378,14 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl252 As System.Web.UI.HtmlControls.HtmlInputText
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl250>
         ctrl250 = Me.__BuildControl__control250
         __parser.AddParsedSubObject(ctrl250)
 
-        '''</ctrl250>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl252>
         ctrl252 = Me.__BuildControl__control252
         __parser.AddParsedSubObject(ctrl252)
 
-        '''</ctrl252>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                        "))
         Return ctrl
     End Function
@@ -457,11 +399,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        '''<ctrl255>
         ctrl.SetStaticString(0, vbCrLf & "                                                ")
         ctrl.SetStaticString(1, vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control255
-        '''</ctrl255>
         Return ctrl
     End Function
 
@@ -486,10 +426,8 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("label")
 
-        '''<ctrl254>
         ctrl.ID = "lblMrpRate"
 
-        '''</ctrl254>
 
         Dim __ctrl As System.Web.UI.Control
 
@@ -508,13 +446,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlInputText
 
-        '''<ctrl256>
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         ctrl.ID = "txtMrpRate"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none; width: 95%;")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "QtyRateClass")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control256
-        '''</ctrl256>
         Return ctrl
     End Function
 
@@ -548,18 +484,14 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl256 As System.Web.UI.HtmlControls.HtmlInputText
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl254>
         ctrl254 = Me.__BuildControl__control254
         __parser.AddParsedSubObject(ctrl254)
 
-        '''</ctrl254>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl256>
         ctrl256 = Me.__BuildControl__control256
         __parser.AddParsedSubObject(ctrl256)
 
-        '''</ctrl256>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                        "))
         Return ctrl
     End Function
@@ -573,11 +505,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        '''<ctrl259>
         ctrl.SetStaticString(0, vbCrLf & "                                                ")
         ctrl.SetStaticString(1, vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control259
-        '''</ctrl259>
         Return ctrl
     End Function
 
@@ -602,10 +532,8 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("label")
 
-        '''<ctrl258>
         ctrl.ID = "lblSupplier"
 
-        '''</ctrl258>
 
         Dim __ctrl As System.Web.UI.Control
 
@@ -632,11 +560,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl258 As System.Web.UI.HtmlControls.HtmlGenericControl
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl258>
         ctrl258 = Me.__BuildControl__control258
         __parser.AddParsedSubObject(ctrl258)
 
-        '''</ctrl258>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                        "))
         Return ctrl
     End Function
@@ -650,10 +576,8 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlInputCheckBox
 
-        '''<ctrl261>
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkSelect"
-        '''</ctrl261>
         Return ctrl
     End Function
 
@@ -674,11 +598,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl261 As System.Web.UI.HtmlControls.HtmlInputCheckBox
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
-        '''<ctrl261>
         ctrl261 = Me.__BuildControl__control261
         __parser.AddParsedSubObject(ctrl261)
 
-        '''</ctrl261>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                        "))
         Return ctrl
     End Function
@@ -725,13 +647,11 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ctrl = New System.Web.UI.HtmlControls.HtmlTableRow
 
 
-        '''<ctrl222>
         ctrl.TemplateControl = Me
         ctrl.ID = "trData"
 
         Me.__BuildControl__control223(ctrl.Cells)
 
-        '''</ctrl222>
         Return ctrl
     End Function
 
@@ -743,11 +663,9 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl222 As System.Web.UI.HtmlControls.HtmlTableRow
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    "))
 
-        '''<ctrl222>
         ctrl222 = Me.__BuildControl__control222
         __parser.AddParsedSubObject(ctrl222)
 
-        '''</ctrl222>
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                "))
     End Sub
 
