@@ -435,7 +435,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width:5em;")
         Dim listItem1 As System.Web.UI.WebControls.ListItem = __BuildControl__control138()
         Dim listItem2, listItem3 As System.Web.UI.WebControls.ListItem
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(listItem1)
         listItem2 = __BuildControl__control139()
         __parser.AddParsedSubObject(listItem2)
@@ -537,7 +537,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width:5em;")
         Dim listItem1 As System.Web.UI.WebControls.ListItem = __BuildControl__control143()
         Dim listItem2, listItem3 As System.Web.UI.WebControls.ListItem
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(listItem1)
         listItem2 = __BuildControl__control144()
         __parser.AddParsedSubObject(listItem2)

@@ -387,7 +387,7 @@ Namespace ASP
             Dim ctrl107 As HtmlInputText
             Dim ctrl108, ctrl109 As ImageButton
             Dim ctrl81, ctrl82, ctrl83, ctrl84, ctrl85, ctrl86 As HtmlInputHidden
-            Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(ctrl78)
             ctrl79 = __BuildControl__control79()
             parser.AddParsedSubObject(ctrl79)

@@ -546,7 +546,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         Dim __ctrl1 As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control31
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(__ctrl1)
 
@@ -778,7 +778,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control63(ByVal __ctrl As System.Web.UI.Control)
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </table>" & vbCrLf & "                                                "))
 

@@ -4,7 +4,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControl__control15(ByVal __ctrl as System.Web.UI.Control)
-        Dim __parser as System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser as System.Web.UI.IParserAccessor = __ctrl
 
         Dim __ctrl1 as System.Web.UI.DataBoundLiteralControl
         __ctrl1 = Me.__BuildControl__control16
@@ -183,7 +183,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __ctrl.CssClass = "NewButton"
         __ctrl.ID = "btnAddBatch"
         __ctrl.ToolTip = "View Batch"
-        __ctrl.TabIndex = CType(9, Short)
+        __ctrl.TabIndex = 9
         __ctrl.CausesValidation = False
         Return __ctrl
     End Function
@@ -202,7 +202,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __ctrl.CssClass = "NewButton"
         __ctrl.ID = "btnAdd"
         __ctrl.ToolTip = "Add Item"
-        __ctrl.TabIndex = CType(9, Short)
+        __ctrl.TabIndex = 9
         Return __ctrl
     End Function
 
@@ -220,13 +220,13 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         __ctrl.CssClass = "NewButton"
         __ctrl.ID = "btnClear"
         __ctrl.ToolTip = "Clear"
-        __ctrl.TabIndex = CType(10, Short)
+        __ctrl.TabIndex = 10
         Return __ctrl
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControl__control76(ByVal __ctrl as System.Web.UI.Control)
-        Dim __parser as System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser as System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl( ControlChars.NewLine + "                                                    <table border='0' cellspacing='0' class='CommonTable' cellpadding='4' style='margin-left: 0px; margin-top: 0px; width: 100%;'>" + ControlChars.NewLine + "                                                "))
     End Sub

@@ -239,7 +239,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControl__control29(ByVal __ctrl As System.Web.UI.Control)
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl,System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf + "                                                    <table border='0' cellspacing='0' cl" & _
                 "ass='CommonTable' cellpadding='4' style='margin-left: 0px; margin-top: 0px; width:" & _

@@ -83,7 +83,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser = CType(ctrl, System.Web.UI.IParserAccessor)
+        __parser = ctrl
 
 
         Dim ctrl227 As System.Web.UI.HtmlControls.HtmlGenericControl
@@ -234,7 +234,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim __ctrl As System.Web.UI.Control
 
         __ctrl = Me.__BuildControl__control247
-        Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = ctrl
         __parser.AddParsedSubObject(__ctrl)
         Return ctrl
     End Function
@@ -265,7 +265,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser = CType(ctrl, System.Web.UI.IParserAccessor)
+        __parser = ctrl
 
 
         Dim ctrl246 As System.Web.UI.HtmlControls.HtmlGenericControl
@@ -326,7 +326,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim __ctrl As System.Web.UI.Control
 
         __ctrl = Me.__BuildControl__control251
-        Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = ctrl
         __parser.AddParsedSubObject(__ctrl)
         Return ctrl
     End Function
@@ -372,7 +372,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
 
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "QtyRateClass")
-        __parser = CType(ctrl, System.Web.UI.IParserAccessor)
+        __parser = ctrl
 
         Dim ctrl250 As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim ctrl252 As System.Web.UI.HtmlControls.HtmlInputText
@@ -432,7 +432,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim __ctrl As System.Web.UI.Control
 
         __ctrl = Me.__BuildControl__control255
-        Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = ctrl
         __parser.AddParsedSubObject(__ctrl)
         Return ctrl
     End Function
@@ -478,7 +478,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
 
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "QtyRateClass")
-        __parser = CType(ctrl, System.Web.UI.IParserAccessor)
+        __parser = ctrl
 
         Dim ctrl254 As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim ctrl256 As System.Web.UI.HtmlControls.HtmlInputText
@@ -538,7 +538,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim __ctrl As System.Web.UI.Control
 
         __ctrl = Me.__BuildControl__control259
-        Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = ctrl
         __parser.AddParsedSubObject(__ctrl)
         Return ctrl
     End Function
@@ -554,7 +554,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser = CType(ctrl, System.Web.UI.IParserAccessor)
+        __parser = ctrl
 
 
         Dim ctrl258 As System.Web.UI.HtmlControls.HtmlGenericControl
@@ -592,7 +592,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
         ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser = CType(ctrl, System.Web.UI.IParserAccessor)
+        __parser = ctrl
 
 
         Dim ctrl261 As System.Web.UI.HtmlControls.HtmlInputCheckBox
@@ -657,7 +657,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     Private Sub __BuildControl__control221(ByVal __ctrl As System.Web.UI.Control)
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
 
         Dim ctrl222 As System.Web.UI.HtmlControls.HtmlTableRow
@@ -671,7 +671,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     Private Sub __BuildControl__control262(ByVal __ctrl As System.Web.UI.Control)
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub

@@ -45,7 +45,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim nillBatchButton, addBatchButton As Global.System.Web.UI.HtmlControls.HtmlInputButton
         Dim batchHeadDiv, detailsDiv As Global.System.Web.UI.HtmlControls.HtmlGenericControl
         Dim batchIdHidden, qtyRoundHidden, rateRoundHidden, batchReqHidden, batchItCodeHidden As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                            <div id=""DivBatchDialogClose""  style="""">" & vbCrLf & "                                "))
         batchCloseButton = Me.__BuildControlbtnBatchClose()
         parser.AddParsedSubObject(batchCloseButton)
@@ -118,7 +118,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control220(ByVal __ctrl As Global.System.Web.UI.Control)
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8766, 1523, True))
     End Sub
 
@@ -141,7 +141,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
     Private Function __BuildControl__control224() As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         Dim indexLiteral As Global.System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control225()
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(indexLiteral)
         Return ctrl
     End Function
@@ -167,7 +167,7 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlGenericControl = New Global.System.Web.UI.HtmlControls.HtmlGenericControl("label")
         ctrl.ID = "lblbatchNo"
         Dim batchNoLiteral As Global.System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control228()
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(batchNoLiteral)
         Return ctrl
     End Function
