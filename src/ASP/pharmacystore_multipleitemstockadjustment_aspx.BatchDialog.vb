@@ -29,43 +29,43 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control64(__ctrl As Control)
-        Dim hdnFoot1 As HtmlInputHidden
-        Dim btnFoot3 As ImageButton
+        Dim hidAdjFootSlNo As HtmlInputHidden
+        Dim btnClear As ImageButton
         Dim rptrFootBatch As Repeater
-        Dim hdnFoot2, hdnFoot3, hdnFoot4 As HtmlInputHidden
-        Dim txtFoot1, txtFoot2, txtFoot3 As HtmlInputText
-        Dim btnFoot1, btnFoot2 As ImageButton
+        Dim hdnFootCatCode, hdnFootItCode, hdnFootAllowLessMRP As HtmlInputHidden
+        Dim txt_ItemCategory, txt_ItemAlias, txt_Item As HtmlInputText
+        Dim btnAddBatch, btnAdd As ImageButton
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                <tr class='hide'>" & vbCrLf & "                                    <td class='' style=""text-align: left; width: 3%;"">" & vbCrLf & "                                        "))
-        hdnFoot1 = __BuildControl__control65()
-        parser.AddParsedSubObject(hdnFoot1)
+        hidAdjFootSlNo = __BuildControl__control65()
+        parser.AddParsedSubObject(hidAdjFootSlNo)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-        hdnFoot2 = __BuildControl__control66()
-        parser.AddParsedSubObject(hdnFoot2)
+        hdnFootCatCode = __BuildControl__control66()
+        parser.AddParsedSubObject(hdnFootCatCode)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-        hdnFoot3 = __BuildControl__control67()
-        parser.AddParsedSubObject(hdnFoot3)
+        hdnFootItCode = __BuildControl__control67()
+        parser.AddParsedSubObject(hdnFootItCode)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                         " & vbCrLf & "                                         "))
-        hdnFoot4 = __BuildControl__control68()
-        parser.AddParsedSubObject(hdnFoot4)
+        hdnFootAllowLessMRP = __BuildControl__control68()
+        parser.AddParsedSubObject(hdnFootAllowLessMRP)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        " & vbCrLf & "                                        " & vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 20%;"">" & vbCrLf & "                                        "))
-        txtFoot1 = __BuildControl__control69()
-        parser.AddParsedSubObject(txtFoot1)
+        txt_ItemCategory = __BuildControl__control69()
+        parser.AddParsedSubObject(txt_ItemCategory)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 10%;"">" & vbCrLf & "                                        "))
-        txtFoot2 = __BuildControl__control70()
-        parser.AddParsedSubObject(txtFoot2)
+        txt_ItemAlias = __BuildControl__control70()
+        parser.AddParsedSubObject(txt_ItemAlias)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 55%;"">" & vbCrLf & "                                        "))
-        txtFoot3 = __BuildControl__control71()
-        parser.AddParsedSubObject(txtFoot3)
+        txt_Item = __BuildControl__control71()
+        parser.AddParsedSubObject(txt_Item)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td class='' style=""width: 5%;"">" & vbCrLf & "                                        "))
-        btnFoot1 = __BuildControl__control72()
-        parser.AddParsedSubObject(btnFoot1)
+        btnAddBatch = __BuildControl__control72()
+        parser.AddParsedSubObject(btnAddBatch)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-        btnFoot2 = __BuildControl__control73()
-        parser.AddParsedSubObject(btnFoot2)
+        btnAdd = __BuildControl__control73()
+        parser.AddParsedSubObject(btnAdd)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td class='' style=""width: 7%;"">" & vbCrLf & "                                        "))
-        btnFoot3 = __BuildControl__control74()
-        parser.AddParsedSubObject(btnFoot3)
+        btnClear = __BuildControl__control74()
+        parser.AddParsedSubObject(btnClear)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""visibility:hidden;"">" & vbCrLf & "                                        <div id='divFootBatch' style=""display: none;"">" & vbCrLf & "                                            "))
         rptrFootBatch = __BuildControl__control75()
         parser.AddParsedSubObject(rptrFootBatch)

@@ -326,36 +326,36 @@ Partial Public Class pharmacystore_multipleitemstockadjustment_aspx
         ' Builds one history row. The order of the AddParsedSubObject calls is the order of the
         ' row's HTML. The data-bound literals get their text when the row is data bound.
         Dim openingLiteral As System.Web.UI.DataBoundLiteralControl = __BuildControl__control265()
-        Dim hiddenField1, hiddenField2, hiddenField3 As System.Web.UI.HtmlControls.HtmlInputHidden
+        Dim hdnItemCode, hdnItemDocNo, hdnItemDocType As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim middleLiteral As System.Web.UI.DataBoundLiteralControl
-        Dim firstLabel, secondLabel As System.Web.UI.WebControls.Label
+        Dim lblQty, lblPRate As System.Web.UI.WebControls.Label
         Dim closingLiteral As System.Web.UI.DataBoundLiteralControl
-        Dim rowImageButton As System.Web.UI.WebControls.ImageButton
+        Dim imgView As System.Web.UI.WebControls.ImageButton
         Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(openingLiteral)
         ' The three hidden fields sit inside the repeater item, so their client IDs are made
         ' unique for each row.
-        hiddenField1 = __BuildControl__control266()
-        parser.AddParsedSubObject(hiddenField1)
+        hdnItemCode = __BuildControl__control266()
+        parser.AddParsedSubObject(hdnItemCode)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
-        hiddenField2 = __BuildControl__control267()
-        parser.AddParsedSubObject(hiddenField2)
+        hdnItemDocNo = __BuildControl__control267()
+        parser.AddParsedSubObject(hdnItemDocNo)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
-        hiddenField3 = __BuildControl__control268()
-        parser.AddParsedSubObject(hiddenField3)
+        hdnItemDocType = __BuildControl__control268()
+        parser.AddParsedSubObject(hdnItemDocType)
         middleLiteral = __BuildControl__control269()
         parser.AddParsedSubObject(middleLiteral)
-        firstLabel = __BuildControl__control270()
-        parser.AddParsedSubObject(firstLabel)
+        lblQty = __BuildControl__control270()
+        parser.AddParsedSubObject(lblQty)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""text-align: right;"">" & vbCrLf & "                                                    "))
-        secondLabel = __BuildControl__control271()
-        parser.AddParsedSubObject(secondLabel)
+        lblPRate = __BuildControl__control271()
+        parser.AddParsedSubObject(lblPRate)
         closingLiteral = __BuildControl__control272()
         parser.AddParsedSubObject(closingLiteral)
         ' The per-row image button is added last, just before the closing div, td and tr of the
         ' row.
-        rowImageButton = __BuildControl__control273()
-        parser.AddParsedSubObject(rowImageButton)
+        imgView = __BuildControl__control273()
+        parser.AddParsedSubObject(imgView)
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    </div>" & vbCrLf & vbCrLf & "                                                </td>" & vbCrLf & "                                            </tr>" & vbCrLf & vbCrLf & "                                        "))
     End Sub
 
