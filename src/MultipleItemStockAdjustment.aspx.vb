@@ -1125,16 +1125,16 @@ Partial Class Store_MultipleItemStockAdjustment
 
                 Case "DeleteRow"
                     With rptBatchdetails
-                        dtfoor.Clear()
+                        dtFoor.Clear()
 
                         dtFooterRow = 0
-                        dtfoor.Clear()
+                        dtFoor.Clear()
                         For m As Integer = 0 To RptrAdjustItem.Items.Count - 1
                             With RptrAdjustItem
                                 ' Items are removed by item code, which the AddBatch and AddRow
                                 ' checks keep unique in the grid.
                                 If e.CommandArgument <> CType(.Items().Item(m).FindControl("hdnItCode"), HtmlInputHidden).Value Then
-                                    dtRowFoor = dtfoor.NewRow
+                                    dtRowFoor = dtFoor.NewRow
                                     dtFooterRow = dtFooterRow + 1
                                     dtRowFoor("SlNo") = dtFooterRow
                                     dtRowFoor("CatCode") = CType(.Items().Item(m).FindControl("hdnCatCode"), HtmlInputHidden).Value
@@ -1206,19 +1206,19 @@ Partial Class Store_MultipleItemStockAdjustment
                                     Next
 
                                     dtRowFoor("BatchDetails") = dtbatchFootMain
-                                    dtfoor.Rows.Add(dtRowFoor)
+                                    dtFoor.Rows.Add(dtRowFoor)
                                 End If
                             End With
                         Next
                     End With
 
-                    dtfoor.AcceptChanges()
-                    RptrAdjustItem.DataSource = dtfoor
+                    dtFoor.AcceptChanges()
+                    RptrAdjustItem.DataSource = dtFoor
                     RptrAdjustItem.DataBind()
                     ' The DataBind recreates every nested batch repeater empty, so each remaining
                     ' item's RptrAdjBatch is rebound from its own BatchDetails, in row order.
                     For Each items As RepeaterItem In RptrAdjustItem.Items
-                        CType(items.FindControl("RptrAdjBatch"), Repeater).DataSource = CType(dtfoor.Rows(items.ItemIndex)("BatchDetails"), Data.DataTable)
+                        CType(items.FindControl("RptrAdjBatch"), Repeater).DataSource = CType(dtFoor.Rows(items.ItemIndex)("BatchDetails"), Data.DataTable)
                         CType(items.FindControl("RptrAdjBatch"), Repeater).DataBind()
                     Next
                 Case "EditBatch"
