@@ -265,11 +265,10 @@ Partial Class Store_MultipleItemStockAdjustment
     ''' does not parse also shows a warning.
     ''' </summary>
     Protected Function DateNullCheck(ByVal ObjDate As Object) As String
-        Dim _genfunction As New GenFunction
         If IsDBNull(ObjDate) Then
             Return ""
         ElseIf TypeOf (ObjDate) Is Date Then
-            Return _genfunction.GetDateString(ObjDate, "dd/MM/yyyy")
+            Return _genfun.GetDateString(ObjDate, "dd/MM/yyyy")
         ElseIf TypeOf (ObjDate) Is String Then
             If ObjDate <> "" Then
                 Dim tempdata As String = ObjDate
@@ -277,7 +276,7 @@ Partial Class Store_MultipleItemStockAdjustment
                 If Not (_genfun.ConvertToDate(tempdata, tempdate, "dd/MM/yyyy")) Then
                     _genfun.RunScript(Me, "ShowError('Warning','Error in Expiry Date..')", False)
                 Else
-                    Return _genfunction.GetDateString(tempdate, "dd/MM/yyyy")
+                    Return _genfun.GetDateString(tempdate, "dd/MM/yyyy")
                 End If
             End If
         Else : Return ""
@@ -1452,7 +1451,6 @@ Partial Class Store_MultipleItemStockAdjustment
 
                 Next
             Next
-            dtData = New Object
             ' All batch rows of all items go to the BLL in a single call.
             dtData = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().SaveMultipleStockAdjustment(dtParam)
             ' Only a Boolean True counts as saved. Any other result falls through to the end of
@@ -1487,7 +1485,6 @@ Partial Class Store_MultipleItemStockAdjustment
                 RptNilStock.DataBind()
             End If
         Catch ex As Exception
-            Dim _genfun As New GenFunction
             _genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -1681,9 +1678,7 @@ Partial Class Store_MultipleItemStockAdjustment
     ''' outside the Int32 range throw OverflowException.
     ''' </summary>
     Function ConvertInteger(ByVal x As Decimal) As Integer
-        Dim y As New Int32
-        y = Convert.ToInt32(x)
-        Return (y)
+        Return Convert.ToInt32(x)
     End Function
 
 #End Region
@@ -1694,8 +1689,7 @@ Partial Class Store_MultipleItemStockAdjustment
     ''' </summary>
     Public Sub FillStockAdjustmentHistory()
         divBatchDetails.Visible = False
-        Dim dtHistory As New Data.DataTable
-        dtHistory = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().GetStockAdjustmentHistory(Session("StoreCounter"), txtFrmDate.Value, txtToDate.Value, "")
+        Dim dtHistory As Data.DataTable = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().GetStockAdjustmentHistory(Session("StoreCounter"), txtFrmDate.Value, txtToDate.Value, "")
 
         If Not (IsNothing(dtHistory)) And dtHistory.Rows.Count > 0 Then
             divcontent.Visible = True
@@ -1715,7 +1709,6 @@ Partial Class Store_MultipleItemStockAdjustment
         Try
             FillStockAdjustmentHistory()
         Catch ex As Exception
-            Dim _genfun As New GenFunction
             _genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -1729,7 +1722,6 @@ Partial Class Store_MultipleItemStockAdjustment
                     CancelStkAdjustment(e.CommandArgument.ToString())
             End Select
         Catch ex As Exception
-            Dim _genfun As New GenFunction
             _genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             ' On failure the client SetDatatable function is also called again.
             _genfun.RunScript(Me, "SetDatatable();", True)
@@ -1744,7 +1736,7 @@ Partial Class Store_MultipleItemStockAdjustment
         Try
             Dim dtStockAdj As Data.DataTable
             Dim dtItemDoc As New Data.DataTable
-            Dim data_Success As New Object
+            Dim data_Success As Object
             dtStockAdj = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().GetStockAdjustmentByID(stkAdjSlNo, Session("StoreCounter"))
             ' If the adjustment is not found, dtItemDoc stays the empty table created above, and
             ' the "Stock Not Found" branch below handles it.
@@ -1784,7 +1776,6 @@ Partial Class Store_MultipleItemStockAdjustment
             ' The early exits above leave hdnReopenAdjDialog unchanged.
             hdnReopenAdjDialog.Value = "Y"
         Catch ex As Exception
-            Dim _genfun As New GenFunction
             _genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
