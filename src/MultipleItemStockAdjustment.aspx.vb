@@ -6,7 +6,6 @@ Imports System.Web.UI.HtmlControls
 Imports System.Web.UI.WebControls
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware.CAS.Domain
-Imports System.Text
 
 Partial Class Store_MultipleItemStockAdjustment
     Inherits System.Web.UI.Page
@@ -334,13 +333,8 @@ Partial Class Store_MultipleItemStockAdjustment
     ''' </summary>
     Protected Sub rptBatchdetails_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles rptBatchdetails.ItemCommand
         Dim dtFootbatch As New Data.DataTable
-        Dim dtFoor As New Data.DataTable
         Dim dtRow As Data.DataRow
         Dim Saveddate As DateTime
-        Dim OriginalQty As Double
-        Dim OriginalMrp As Double
-        Dim OriginalPrate As Double
-        Dim Slno As Integer
         Dim dtFooterRow As Integer = 0
         Dim i As Integer = 0
         Dim strExpdate As String
@@ -498,9 +492,6 @@ Partial Class Store_MultipleItemStockAdjustment
                     With RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0)
                         dtFootbatch.Clear()
                         For i = 0 To rptBatchdetails.Items.Count - 1
-                            OriginalQty = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtPQty"), HtmlInputText).Value)
-                            OriginalMrp = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtMRP"), HtmlInputText).Value)
-                            OriginalPrate = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtRate"), HtmlInputText).Value)
                             dtRow = dtFootbatch.NewRow
                             dtFooterRow = dtFooterRow + 1
                             dtRow("SlNo") = dtFooterRow
@@ -552,8 +543,6 @@ Partial Class Store_MultipleItemStockAdjustment
                                 _genfun.RunScript(Me, "ShowError('Warning','Item MRP should be greater than Zero ');", False)
                                 Exit Sub
                             End If
-                            OriginalMrp = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtMrp"), HtmlInputText).Value)
-                            OriginalMrp = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtRate"), HtmlInputText).Value)
 
 
                             dtFootbatch.Rows.Add(dtRow)
@@ -681,9 +670,6 @@ Partial Class Store_MultipleItemStockAdjustment
                         dtFooterRow = 0
                         For i = 0 To rptBatchdetails.Items.Count - 1
                             If e.CommandArgument <> CType(.Items().Item(i).FindControl("hidSlno"), HtmlInputHidden).Value Then
-                                OriginalQty = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtPQty"), HtmlInputText).Value)
-                                OriginalMrp = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtMRP"), HtmlInputText).Value)
-                                OriginalPrate = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtRate"), HtmlInputText).Value)
                                 dtRow = dtFootbatch.NewRow
                                 dtFooterRow = dtFooterRow + 1
                                 dtRow("SlNo") = dtFooterRow
@@ -805,7 +791,6 @@ Partial Class Store_MultipleItemStockAdjustment
         Dim dtBatchRow As Data.DataRow
         Dim dtFooterRow As Integer = 0
         Dim i As Integer = 0
-        Dim strExpdate As String
         Try
             dtFoor.Columns.Add("SlNo")
             dtFoor.Columns.Add("Category")
@@ -829,7 +814,6 @@ Partial Class Store_MultipleItemStockAdjustment
                     End With
                     With RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0)
                         'CHECK WHETHER ADD ROW ITEMCODE ALREADY EXIST IN GRID WHILE CHECKING ADD BATCH BUTTON 
-                        strExpdate = CType(.FindControl("hdnFootItCode"), HtmlInputHidden).Value
                         ' In edit mode the item is already in the grid, so this duplicate check is
                         ' skipped.
                         If dtFoor.Select(" ItemCode='" + CType(.FindControl("hdnFootItCode"), HtmlInputHidden).Value + "'  ").Count > 0 And hdnmode.Value <> "E" Then
@@ -1411,7 +1395,6 @@ Partial Class Store_MultipleItemStockAdjustment
                     ' A batch that already has stock (O) keeps the document, serial, pack and
                     ' strip it came with.
                     If strtemp.ItcNew = "O" Then
-                        strtemp.ItcNew = "O"
                         strtemp.ItemDocType = CType(itemdetail.FindControl("hidDocType"), HtmlInputHidden).Value
                         strtemp.ItemSlNo = CType(itemdetail.FindControl("hidItcSlno"), HtmlInputHidden).Value
                         strtemp.ItemDocDate = CType(itemdetail.FindControl("hidDocDate"), HtmlInputHidden).Value
@@ -1473,7 +1456,6 @@ Partial Class Store_MultipleItemStockAdjustment
 
     Protected Sub btnNillBatch_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNillBatch.ServerClick
 
-        Dim bder As New StringBuilder
         Try
             _genfun.RunScript(Me, "ShowNilStock();", True)
 
@@ -1493,11 +1475,7 @@ Partial Class Store_MultipleItemStockAdjustment
 
         Dim dtFooterRow As Integer = 0
         Dim i As Integer = 0
-        Dim OriginalQty As Double
-        Dim OriginalMrp As Double
-        Dim OriginalPrate As Double
         Dim dtFootbatch As New Data.DataTable
-        Dim dtContorl As New Data.DataTable
         Dim dtRow As Data.DataRow
         Try
             dtFootbatch.Columns.Add("SLNO")
@@ -1532,9 +1510,6 @@ Partial Class Store_MultipleItemStockAdjustment
             ' The posted dialog rows are rebuilt first, with the same rate and MRP checks as
             ' AddRow, so the checked batches come after them.
             For i = 0 To rptBatchdetails.Items.Count - 1
-                OriginalQty = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtPQty"), HtmlInputText).Value)
-                OriginalMrp = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtMRP"), HtmlInputText).Value)
-                OriginalPrate = Val(CType(rptBatchdetails.Items.Item(i).FindControl("txtRate"), HtmlInputText).Value)
                 dtRow = dtFootbatch.NewRow
                 dtFooterRow = dtFooterRow + 1
                 dtRow("SlNo") = dtFooterRow
@@ -1714,7 +1689,6 @@ Partial Class Store_MultipleItemStockAdjustment
     End Sub
 
     Protected Sub rptStockAdjustmentHistory_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles rptStockAdjustmentHistory.ItemCommand
-        Dim dataInventory As New Data.DataTable
         Try
             Select Case e.CommandName
                 ' CommandArgument carries the adjustment serial that CancelStkAdjustment cancels.
