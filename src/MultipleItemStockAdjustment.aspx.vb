@@ -223,11 +223,11 @@ Partial Class Store_MultipleItemStockAdjustment
                 ' In edit mode the collected batches replace the nested repeater of the item being
                 ' edited. If no row had a quantity, that item's batches are left as they were.
                 For Each items As RepeaterItem In RptrAdjustItem.Items
-                    Dim rptFoorBatch As Repeater
+                    Dim rptAdjBatch As Repeater
                     If hdnTempItemCode.Value.Trim = CType(items.FindControl("hdnItCode"), HtmlInputHidden).Value.Trim AndAlso dtFootbatch.Rows.Count > 0 Then
-                        rptFoorBatch = CType(items.FindControl("RptrAdjBatch"), Repeater)
-                        rptFoorBatch.DataSource = dtFootbatch
-                        rptFoorBatch.DataBind()
+                        rptAdjBatch = CType(items.FindControl("RptrAdjBatch"), Repeater)
+                        rptAdjBatch.DataSource = dtFootbatch
+                        rptAdjBatch.DataBind()
                         Exit For
                     End If
                 Next
@@ -235,10 +235,10 @@ Partial Class Store_MultipleItemStockAdjustment
                 ' For a new item the batches go into the footer repeater, and AddRow copies them
                 ' from there into the item's row.
                 If dtFootbatch.Rows.Count > 0 Then
-                    Dim rptFoorBatch As Repeater
-                    rptFoorBatch = CType(RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0).FindControl("RptrFootAdjBatch"), Repeater)
-                    rptFoorBatch.DataSource = dtFootbatch
-                    rptFoorBatch.DataBind()
+                    Dim rptFootAdjBatch As Repeater
+                    rptFootAdjBatch = CType(RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0).FindControl("RptrFootAdjBatch"), Repeater)
+                    rptFootAdjBatch.DataSource = dtFootbatch
+                    rptFootAdjBatch.DataBind()
                 End If
             End If
             ' The temporary fields are cleared so the next transfer goes to the footer item again.
@@ -950,9 +950,9 @@ Partial Class Store_MultipleItemStockAdjustment
                             dtbatchFoor.Columns.Add("ITC_NEW")
                             dtbatchFoor.Columns.Add("SAVED")
                             dtbatchFoor.Columns.Add("REMOVED")
-                            Dim rptBatchdetails As Repeater
-                            rptBatchdetails = CType(.Items().Item(i).FindControl("RptrAdjBatch"), Repeater)
-                            For Each itemdetail As RepeaterItem In rptBatchdetails.Items
+                            Dim rptAdjBatch As Repeater
+                            rptAdjBatch = CType(.Items().Item(i).FindControl("RptrAdjBatch"), Repeater)
+                            For Each itemdetail As RepeaterItem In rptAdjBatch.Items
                                 dtBatchRow = dtbatchFoor.NewRow
                                 dtBatchRow("SLNO") = CType(itemdetail.FindControl("hidSlno"), HtmlInputHidden).Value
                                 dtBatchRow("IT_CODE") = CType(itemdetail.FindControl("hidItCode"), HtmlInputHidden).Value
@@ -1044,20 +1044,20 @@ Partial Class Store_MultipleItemStockAdjustment
                         dtbatchFootMain.Columns.Add("SAVED")
                         dtbatchFootMain.Columns.Add("REMOVED")
 
-                        Dim rptFootBatch As Repeater
-                        rptFootBatch = CType(RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0).FindControl("RptrFootAdjBatch"), Repeater)
+                        Dim rptFootAdjBatch As Repeater
+                        rptFootAdjBatch = CType(RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0).FindControl("RptrFootAdjBatch"), Repeater)
 
                         ' A new item must carry at least one batch. With none, the warning is
                         ' shown and the batch dialog is opened again by clicking btnAddBatch on
                         ' the client.
                         If hdnmode.Value <> "E" Then
-                            If rptFootBatch.Items.Count <= 0 Then
+                            If rptFootAdjBatch.Items.Count <= 0 Then
                                 _genfun.RunScript(Me, "ShowError('Warning','No Batch Selected')", False)
                                 _genfun.RunScript(Me, "$('#RptrAdjustItem_btnAddBatch').click();", True)
                                 Exit Sub
                             End If
 
-                            For Each ItemDetail As RepeaterItem In rptFootBatch.Items
+                            For Each ItemDetail As RepeaterItem In rptFootAdjBatch.Items
                                 dtBatchRow = dtbatchFootMain.NewRow
                                 dtBatchRow("SLNO") = CType(ItemDetail.FindControl("hidSlno"), HtmlInputHidden).Value
                                 dtBatchRow("IT_CODE") = CType(ItemDetail.FindControl("hidItCode"), HtmlInputHidden).Value
@@ -1100,10 +1100,10 @@ Partial Class Store_MultipleItemStockAdjustment
                     ' code. The uniqueness check above keeps that match single, and Select(...)(0)
                     ' throws if no row matches.
                     For Each items As RepeaterItem In RptrAdjustItem.Items
-                        Dim rptBatchdetails As Repeater
-                        rptBatchdetails = CType(items.FindControl("RptrAdjBatch"), Repeater)
-                        rptBatchdetails.DataSource = CType(dtFoor.Select("ItemCode='" + CType(items.FindControl("hdnItCode"), HtmlInputHidden).Value.Trim + "'")(0)("BatchDetails"), Data.DataTable)
-                        rptBatchdetails.DataBind()
+                        Dim rptAdjBatch As Repeater
+                        rptAdjBatch = CType(items.FindControl("RptrAdjBatch"), Repeater)
+                        rptAdjBatch.DataSource = CType(dtFoor.Select("ItemCode='" + CType(items.FindControl("hdnItCode"), HtmlInputHidden).Value.Trim + "'")(0)("BatchDetails"), Data.DataTable)
+                        rptAdjBatch.DataBind()
                     Next
 
                 Case "DeleteRow"
@@ -1154,10 +1154,10 @@ Partial Class Store_MultipleItemStockAdjustment
                                     dtbatchFootMain.Columns.Add("SAVED")
                                     dtbatchFootMain.Columns.Add("REMOVED")
 
-                                    Dim rptFootBatch As Repeater
-                                    rptFootBatch = CType(.Items().Item(m).FindControl("RptrAdjBatch"), Repeater)
+                                    Dim rptAdjBatch As Repeater
+                                    rptAdjBatch = CType(.Items().Item(m).FindControl("RptrAdjBatch"), Repeater)
 
-                                    For Each ItemDetail As RepeaterItem In rptFootBatch.Items
+                                    For Each ItemDetail As RepeaterItem In rptAdjBatch.Items
                                         dtBatchRow = dtbatchFootMain.NewRow
 
                                         dtBatchRow("SLNO") = CType(ItemDetail.FindControl("hidSlno"), HtmlInputHidden).Value
@@ -1248,8 +1248,8 @@ Partial Class Store_MultipleItemStockAdjustment
                             ' edit and leave it out of its duplicate check.
                             CType(RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0).FindControl("hidAdjFootSlNo"), HtmlInputHidden).Value = CType(batchmain.FindControl("hdnAdjSlno"), HtmlInputHidden).Value
 
-                            Dim dtbatchrpt As Repeater = CType(batchmain.FindControl("RptrAdjBatch"), Repeater)
-                            For Each batchItemDetail As RepeaterItem In dtbatchrpt.Items
+                            Dim rptAdjBatch As Repeater = CType(batchmain.FindControl("RptrAdjBatch"), Repeater)
+                            For Each batchItemDetail As RepeaterItem In rptAdjBatch.Items
                                 batchRowmain = dtbatchFootMain.NewRow
                                 batchRowmain("SLNO") = CType(batchItemDetail.FindControl("hidSlno"), HtmlInputHidden).Value
                                 batchRowmain("IT_CODE") = CType(batchItemDetail.FindControl("hidItCode"), HtmlInputHidden).Value
@@ -1342,10 +1342,10 @@ Partial Class Store_MultipleItemStockAdjustment
             For i As Integer = 0 To RptrAdjustItem.Items.Count - 1
                 Dim rptrow = RptrAdjustItem.Items(i)
                 Dim strtemp As StoreStockAdjustmentDto
-                Dim rptBatchdetails As Repeater
-                rptBatchdetails = CType(rptrow.FindControl("RptrAdjBatch"), Repeater)
+                Dim rptAdjBatch As Repeater
+                rptAdjBatch = CType(rptrow.FindControl("RptrAdjBatch"), Repeater)
 
-                For Each itemdetail As RepeaterItem In rptBatchdetails.Items
+                For Each itemdetail As RepeaterItem In rptAdjBatch.Items
 
                     strtemp = New StoreStockAdjustmentDto
                     ' Posted text is converted to the DTO and parameter types implicitly. A blank
@@ -1636,10 +1636,10 @@ Partial Class Store_MultipleItemStockAdjustment
             rptBatchdetails.DataBind()
 
             For Each items As RepeaterItem In RptrAdjustItem.Items
-                Dim rptBatchdetails As Repeater
-                rptBatchdetails = CType(items.FindControl("RptrAdjBatch"), Repeater)
-                rptBatchdetails.DataSource = CType(dtFootbatch.Select("ItemCode='" + CType(items.FindControl("hdnItCode"), HtmlInputHidden).Value.Trim + "'")(0)("BatchDetails"), Data.DataTable)
-                rptBatchdetails.DataBind()
+                Dim rptAdjBatch As Repeater
+                rptAdjBatch = CType(items.FindControl("RptrAdjBatch"), Repeater)
+                rptAdjBatch.DataSource = CType(dtFootbatch.Select("ItemCode='" + CType(items.FindControl("hdnItCode"), HtmlInputHidden).Value.Trim + "'")(0)("BatchDetails"), Data.DataTable)
+                rptAdjBatch.DataBind()
             Next
 
 
