@@ -1335,112 +1335,112 @@ Partial Class Store_MultipleItemStockAdjustment
 
     Public Function SaveData() As Boolean
         Try
-            Dim dtParam As New List(Of StoreStockAdjustmentDto)
-            Dim dtData As Object
+            Dim lines As New List(Of StoreStockAdjustmentDto)
+            Dim saved As Object
 
 
             For i As Integer = 0 To RptrAdjustItem.Items.Count - 1
                 Dim rptrow = RptrAdjustItem.Items(i)
-                Dim strtemp As StoreStockAdjustmentDto
+                Dim line As StoreStockAdjustmentDto
                 Dim rptAdjBatch As Repeater
                 rptAdjBatch = CType(rptrow.FindControl("RptrAdjBatch"), Repeater)
 
                 For Each itemdetail As RepeaterItem In rptAdjBatch.Items
 
-                    strtemp = New StoreStockAdjustmentDto
+                    line = New StoreStockAdjustmentDto
                     ' Posted text is converted to the DTO and parameter types implicitly. A blank
                     ' quantity, rate or MRP throws on conversion to Double, and SaveData then
                     ' returns False.
-                    strtemp.StockSlNo = CType(itemdetail.FindControl("hidSlno"), HtmlInputHidden).Value
-                    strtemp.SupplierCode = CType(itemdetail.FindControl("hidSuCode"), HtmlInputHidden).Value
+                    line.StockSlNo = CType(itemdetail.FindControl("hidSlno"), HtmlInputHidden).Value
+                    line.SupplierCode = CType(itemdetail.FindControl("hidSuCode"), HtmlInputHidden).Value
                     ' The item code comes from the outer grid row, not from the batch row's
                     ' hidItCode.
-                    strtemp.ItemCode = CType(rptrow.FindControl("hdnItCode"), HtmlInputHidden).Value
-                    strtemp.ItemType = CType(itemdetail.FindControl("hidItcType"), HtmlInputHidden).Value
-                    strtemp.ItemBatchNo = CType(itemdetail.FindControl("hdnBatch"), HtmlInputHidden).Value
-                    _genfun.ConvertToDate(CType(itemdetail.FindControl("txtExpDate"), HtmlInputText).Value, strtemp.ItemExpDate, "dd/MM/yyyy")
-                    strtemp.ItcNew = CType(itemdetail.FindControl("hidItcNew"), HtmlInputHidden).Value
+                    line.ItemCode = CType(rptrow.FindControl("hdnItCode"), HtmlInputHidden).Value
+                    line.ItemType = CType(itemdetail.FindControl("hidItcType"), HtmlInputHidden).Value
+                    line.ItemBatchNo = CType(itemdetail.FindControl("hdnBatch"), HtmlInputHidden).Value
+                    _genfun.ConvertToDate(CType(itemdetail.FindControl("txtExpDate"), HtmlInputText).Value, line.ItemExpDate, "dd/MM/yyyy")
+                    line.ItcNew = CType(itemdetail.FindControl("hidItcNew"), HtmlInputHidden).Value
                     ' Quantities are turned into base units and rates into per-unit values, which
                     ' is why the saved purchase and MRP types are N. Example with pack 10 and
                     ' strip 5: 2 boxes (B) become 2 * 10 * 5 = 100, and a box rate of 500 becomes
                     ' 500 / 10 / 5 = 10.
-                    strtemp.Qty = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("txtPQty"), HtmlInputText).Value, _
+                    line.Qty = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("txtPQty"), HtmlInputText).Value, _
                             CType(itemdetail.FindControl("hidPurType"), HtmlInputHidden).Value, _
                            Val(CType(itemdetail.FindControl("hidPack"), HtmlInputHidden).Value), _
                             Val(CType(itemdetail.FindControl("hidStrip"), HtmlInputHidden).Value), "QTY")
-                    strtemp.PurType = "N"
-                    strtemp.PurRate = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("txtRate"), HtmlInputText).Value, _
+                    line.PurType = "N"
+                    line.PurRate = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("txtRate"), HtmlInputText).Value, _
                             CType(itemdetail.FindControl("hidPurType"), HtmlInputHidden).Value, _
                             Val(CType(itemdetail.FindControl("hidPack"), HtmlInputHidden).Value), _
                             Val(CType(itemdetail.FindControl("hidStrip"), HtmlInputHidden).Value), "RATE")
-                    strtemp.MrpType = "N"
+                    line.MrpType = "N"
 
-                    strtemp.OrgMrp = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("hidOrgMRP"), HtmlInputHidden).Value, _
+                    line.OrgMrp = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("hidOrgMRP"), HtmlInputHidden).Value, _
                             CType(itemdetail.FindControl("hidMrpType"), HtmlInputHidden).Value, _
                             Val(CType(itemdetail.FindControl("hidPack"), HtmlInputHidden).Value), _
                             Val(CType(itemdetail.FindControl("hidStrip"), HtmlInputHidden).Value), "RATE")
-                    strtemp.Mrp = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("txtMRP"), HtmlInputText).Value, _
+                    line.Mrp = QtyAndRateTypeConvertion(CType(itemdetail.FindControl("txtMRP"), HtmlInputText).Value, _
                             CType(itemdetail.FindControl("hidMrpType"), HtmlInputHidden).Value, _
                              Val(CType(itemdetail.FindControl("hidPack"), HtmlInputHidden).Value), _
                              Val(CType(itemdetail.FindControl("hidStrip"), HtmlInputHidden).Value), "RATE")
-                    strtemp.TaxCode = CType(itemdetail.FindControl("hidTxCode"), HtmlInputHidden).Value
-                    strtemp.UserCode = Session("UserCode")
-                    strtemp.StcDesc = CType(itemdetail.FindControl("txtRemarks"), HtmlInputText).Value
+                    line.TaxCode = CType(itemdetail.FindControl("hidTxCode"), HtmlInputHidden).Value
+                    line.UserCode = Session("UserCode")
+                    line.StcDesc = CType(itemdetail.FindControl("txtRemarks"), HtmlInputText).Value
                     If Len(Trim(CType(itemdetail.FindControl("hidMrpType"), HtmlInputHidden).Value)) = 0 Then
-                        strtemp.MrpType = "N"
+                        line.MrpType = "N"
                     End If
-                    strtemp.StCode = Session("StoreCounter")
-                    strtemp.MhCode = Session("HoCode")
-                    strtemp.PhysicalStock = 0.0
+                    line.StCode = Session("StoreCounter")
+                    line.MhCode = Session("HoCode")
+                    line.PhysicalStock = 0.0
                     ' A batch that already has stock (O) keeps the document, serial, pack and
                     ' strip it came with.
-                    If strtemp.ItcNew = "O" Then
-                        strtemp.ItemDocType = CType(itemdetail.FindControl("hidDocType"), HtmlInputHidden).Value
-                        strtemp.ItemSlNo = CType(itemdetail.FindControl("hidItcSlno"), HtmlInputHidden).Value
-                        strtemp.ItemDocDate = CType(itemdetail.FindControl("hidDocDate"), HtmlInputHidden).Value
-                        strtemp.ItemDocNo = CType(itemdetail.FindControl("hidDocNo"), HtmlInputHidden).Value
-                        strtemp.Strip = Val(CType(itemdetail.FindControl("hidStrip"), HtmlInputHidden).Value)
-                        strtemp.Pack = Val(CType(itemdetail.FindControl("hidPack"), HtmlInputHidden).Value)
+                    If line.ItcNew = "O" Then
+                        line.ItemDocType = CType(itemdetail.FindControl("hidDocType"), HtmlInputHidden).Value
+                        line.ItemSlNo = CType(itemdetail.FindControl("hidItcSlno"), HtmlInputHidden).Value
+                        line.ItemDocDate = CType(itemdetail.FindControl("hidDocDate"), HtmlInputHidden).Value
+                        line.ItemDocNo = CType(itemdetail.FindControl("hidDocNo"), HtmlInputHidden).Value
+                        line.Strip = Val(CType(itemdetail.FindControl("hidStrip"), HtmlInputHidden).Value)
+                        line.Pack = Val(CType(itemdetail.FindControl("hidPack"), HtmlInputHidden).Value)
                     Else
                         ' A new batch is filed under document type A with serial 001 and no
                         ' document. Its pack and strip come from the item record and default to 1
                         ' when missing. CancelStkAdjustment looks up new batches by this document
                         ' type A.
-                        strtemp.ItcNew = "N"
-                        strtemp.ItemDocType = "A"
-                        strtemp.ItemSlNo = "001"
-                        strtemp.ItemDocDate = Nothing
-                        strtemp.ItemDocNo = ""
+                        line.ItcNew = "N"
+                        line.ItemDocType = "A"
+                        line.ItemSlNo = "001"
+                        line.ItemDocDate = Nothing
+                        line.ItemDocNo = ""
                         Dim dtstkadj = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().GetPackStripQty(CType(itemdetail.FindControl("hidItCode"), HtmlInputHidden).Value.Trim)
                         If Not (IsNothing(dtstkadj)) And dtstkadj.Rows.Count > 0 Then
                             If Not (IsDBNull(dtstkadj.Rows(0).Item("itn_pack"))) Then
-                                strtemp.Pack = dtstkadj.Rows(0).Item("itn_pack")
+                                line.Pack = dtstkadj.Rows(0).Item("itn_pack")
                             Else
-                                strtemp.Pack = 1
+                                line.Pack = 1
                             End If
                             If Not (IsDBNull(dtstkadj.Rows(0).Item("itn_strip"))) Then
-                                strtemp.Strip = dtstkadj.Rows(0).Item("itn_strip")
+                                line.Strip = dtstkadj.Rows(0).Item("itn_strip")
                             Else
-                                strtemp.Strip = 1
+                                line.Strip = 1
                             End If
                         Else
-                            strtemp.Pack = 1
-                            strtemp.Strip = 1
+                            line.Pack = 1
+                            line.Strip = 1
                         End If
 
                     End If
 
-                    dtParam.Add(strtemp)
+                    lines.Add(line)
 
                 Next
             Next
             ' All batch rows of all items go to the BLL in a single call.
-            dtData = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().SaveMultipleStockAdjustment(dtParam)
+            saved = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().SaveMultipleStockAdjustment(lines)
             ' Only a Boolean True counts as saved. Any other result falls through to the end of
             ' the function, which returns the default False. After a success the item grid is
             ' emptied.
-            If TypeOf (dtData) Is Boolean Then
-                If (dtData) Then
+            If TypeOf (saved) Is Boolean Then
+                If (saved) Then
                     initializeRepeater()
                     Return True
                 Else
