@@ -1320,15 +1320,12 @@ Partial Class Store_MultipleItemStockAdjustment
             Exit Sub
         End If
 
-        Dim ScanMessage As String
         ' The history is refreshed only after a successful save.
         If SaveData() = True Then
             FillStockAdjustmentHistory()
-            ScanMessage = "ShowError('Info','Data Saved');"
-            _genfun.RunScript(Me, ScanMessage, False)
+            _genfun.RunScript(Me, "ShowError('Info','Data Saved');", False)
         Else
-            ScanMessage = "ShowError('Error','Error Cannot Save');"
-            _genfun.RunScript(Me, ScanMessage, False)
+            _genfun.RunScript(Me, "ShowError('Error','Error Cannot Save');", False)
         End If
         _genfun.RunScript(Me, "$('#btSave').removeAttr('disabled');", False)
     End Sub
