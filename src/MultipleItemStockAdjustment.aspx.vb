@@ -1803,21 +1803,21 @@ Partial Class Store_MultipleItemStockAdjustment
 
     ''' <summary>
     ''' Converts a quantity to base units, or a rate to a per-unit rate. Type B multiplies or
-    ''' divides by both PcakQty and BoxQty, P by PcakQty only, and N leaves the value as it is. Any
+    ''' divides by both PackQty and StripQty, P by PackQty only, and N leaves the value as it is. Any
     ''' other type, including blank, gives 0, and the type match is case-sensitive. Pack and strip
     ''' arrive from Val as Double and are rounded to Integer on the call, with halves going to the
     ''' even number, so 2.5 becomes 2.
     ''' </summary>
-    Private Function QtyAndRateTypeConvertion(ByVal value As Double, ByVal valType As String, ByVal PcakQty As Integer, ByVal BoxQty As Integer, ByVal ConvertionFor As String) As Double
-        Dim convertedPrate As Double = 0
+    Private Function QtyAndRateTypeConvertion(ByVal value As Double, ByVal valType As String, ByVal PackQty As Integer, ByVal StripQty As Integer, ByVal ConvertionFor As String) As Double
+        Dim converted As Double = 0
         If ConvertionFor.ToUpper = "QTY" Then
             Select Case valType
                 Case "B"
-                    convertedPrate = value * PcakQty * BoxQty
+                    converted = value * PackQty * StripQty
                 Case "P"
-                    convertedPrate = value * PcakQty
+                    converted = value * PackQty
                 Case "N"
-                    convertedPrate = value
+                    converted = value
             End Select
         ElseIf ConvertionFor.ToUpper = "RATE" Then
             Select Case valType
@@ -1825,14 +1825,14 @@ Partial Class Store_MultipleItemStockAdjustment
                     ' FormatNumber returns text rounded to InveDecimal places with no digit
                     ' grouping, and that text is converted back to Double. With InveDecimal 4, a
                     ' rate of 10 split over a pack of 3 gives 3.3333.
-                    convertedPrate = FormatNumber(value / PcakQty / BoxQty, InveDecimal, TriState.True, TriState.False, TriState.False)
+                    converted = FormatNumber(value / PackQty / StripQty, InveDecimal, TriState.True, TriState.False, TriState.False)
                 Case "P"
-                    convertedPrate = FormatNumber(value / PcakQty, InveDecimal, TriState.True, TriState.False, TriState.False)
+                    converted = FormatNumber(value / PackQty, InveDecimal, TriState.True, TriState.False, TriState.False)
                 Case "N"
-                    convertedPrate = FormatNumber(value, InveDecimal, TriState.True, TriState.False, TriState.False)
+                    converted = FormatNumber(value, InveDecimal, TriState.True, TriState.False, TriState.False)
             End Select
         End If
-        Return convertedPrate
+        Return converted
     End Function
 
 
