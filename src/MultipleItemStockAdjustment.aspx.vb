@@ -614,9 +614,7 @@ Partial Class Store_MultipleItemStockAdjustment
                         End With
                     End If
 
-                    With rptBatchdetails
-                        rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
-                    End With
+                    rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
 
                 Case "EditItem"
                     With rptBatchdetails
@@ -661,9 +659,7 @@ Partial Class Store_MultipleItemStockAdjustment
                             End If
                         Next
                     End With
-                    With rptBatchdetails
-                        rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
-                    End With
+                    rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
                 Case "DeleteRow"
                     With rptBatchdetails
                         dtFootbatch.Clear()
@@ -711,9 +707,7 @@ Partial Class Store_MultipleItemStockAdjustment
                     dtFootbatch.AcceptChanges()
                     rptBatchdetails.DataSource = dtFootbatch
                     rptBatchdetails.DataBind()
-                    With rptBatchdetails
-                        rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
-                    End With
+                    rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
                 Case "ClearTxt"
                     With rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0)
                         CType(.FindControl("hdnSuCode"), HtmlInputHidden).Value = String.Empty
@@ -729,9 +723,7 @@ Partial Class Store_MultipleItemStockAdjustment
                         CType(.FindControl("txtFootRemarks"), HtmlTextArea).Value = String.Empty
                         CType(.FindControl("txtFoorOriginalMrp"), HtmlInputText).Value = String.Empty
                     End With
-                    With rptBatchdetails
-                        rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
-                    End With
+                    rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
             End Select
         Catch ex As Exception
             _genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -883,9 +875,7 @@ Partial Class Store_MultipleItemStockAdjustment
                     End With
                     ' Clearing the mode makes the next AddBatch treat its item as new.
                     hdnmode.Value = ""
-                    With rptBatchdetails
-                        rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
-                    End With
+                    rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
 
                 Case "AddRow"
                     'VALIDATION ON FOOTER CONTROL OPERATION =============================
@@ -1287,9 +1277,7 @@ Partial Class Store_MultipleItemStockAdjustment
                     rptBatchdetails.DataSource = dtbatchFootMain
                     rptBatchdetails.DataBind()
                     divBatchDetails.Visible = True
-                    With rptBatchdetails
-                        rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
-                    End With
+                    rptBatchdetails.Controls(rptBatchdetails.Controls.Count - 1).Controls(0).FindControl("txtFootSupplier").Focus()
                 Case "ClearTxt"
 
                     With RptrAdjustItem.Controls(RptrAdjustItem.Controls.Count - 1).Controls(0)
